@@ -1,0 +1,4 @@
+Partial Class start
+    Inherits System.Windows.Forms.Form
+
+End Class
