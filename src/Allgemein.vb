@@ -32,7 +32,8 @@ Module Allgemein
     Public vini_datei As String
     Public vverzeichnis_verarbeitet As String
     Public vverzeichnis_merge As String
-    Public v_db As New OleDbConnection
+    ' Created by class_h_db.db_open when a database is used; Mono has no OLE DB and throws on New.
+    Public v_db As OleDbConnection
     Public v_db_name As String
     Public v_db_server As String
     Public v_db_user As String = ""
@@ -453,7 +454,7 @@ Module Allgemein
         toolTip1.SetToolTip(f.ReSize_A0, "Ausgabeformat A0 841x1189 mm")
         toolTip1.SetToolTip(f.resize_eigenes_format, "eigenes Ausgabeformat")
         toolTip1.SetToolTip(f.ReSize_hoch, "Ausgabeformat Portrait")
-        toolTip1.SetToolTip(f.ReSize_hoch, "Ausgabeformat Landscape")
+        toolTip1.SetToolTip(f.reSize_quer, "Ausgabeformat Landscape")
         toolTip1.SetToolTip(f.border_mm, "Rand (in Millimeter) hinzufügen")
 
         toolTip1.SetToolTip(f.Button9, "Auf beschnittenen Bereich verkleinern, Rotation entfernen")

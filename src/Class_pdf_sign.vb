@@ -42,12 +42,12 @@ Public Class Class_pdf_sign
     Public Function SignPdf(ByVal sInFile As String,
                      ByVal sOutFile As String) As Boolean
         Dim stamper As PdfStamper = Nothing
+        Dim outputStream As FileStream = Nothing
         Try
             If Not File.Exists(sInFile) Then
                 sLastError = "Quelldatei " + sInFile + " nicht vorhanden."
                 Return False
             End If
-            Dim outputStream As FileStream
             Dim reader As New PdfReader(sInFile)
             outputStream = New FileStream(sOutFile, FileMode.Create, FileAccess.Write)
             If bMultipleSignatures Then
@@ -68,7 +68,7 @@ Public Class Class_pdf_sign
                 reader.Close()
                 Return False
             End If
-            appearance.SetCrypto(certificate.akp, certificate.chain, Nothing, PdfSignatureAppearance.WINCER_SIGNED)
+            appearance.SetCrypto(certificate.akp, certificate.chain, Nothing, PdfSignatureAppearance.WincerSigned)
             If certificate.sLastError <> "" Then
                 sLastError = certificate.sLastError
                 reader.Close()
@@ -83,8 +83,7 @@ Public Class Class_pdf_sign
                     Return False
                 End If
                 Try
-                    Dim loadImage As System.Drawing.Image = System.Drawing.Image.FromFile(cert_image)
-                    appearance.Image = iTextSharp.text.Image.GetInstance(loadImage, loadImage.RawFormat)
+                    appearance.Image = iTextSharp.text.Image.GetInstance(cert_image)
                 Catch ex As Exception
                     ' A failed image load is recorded here, but signing continues without the
                     ' image.
@@ -111,6 +110,7 @@ Public Class Class_pdf_sign
             Catch ex As Exception
 
             End Try
+            If Not IsNothing(outputStream) Then outputStream.Close()
         End Try
     End Function
 End Class

@@ -78,6 +78,8 @@ Module PDF
 
             dt_pdf_pages.Clear()
             dt_pdf_pages_gruppiert.Clear()
+            dt_pdf_pages_drehen.Clear()
+            .seiten_formate_combo.Items.Clear()
             .format_unterschiedlich.Checked = False
             .format_unterschiedlich.Enabled = False
             ' Page 1's crop box is the reference; any later page with a different width or height
@@ -117,12 +119,10 @@ Module PDF
                 'unterschiedliche Seitenformate
                 If page_width <> PDFFile.GetCropBox(i).Width Then
                     format_unterschiedlich = True
-                    Exit For
                 End If
 
                 If page_height <> PDFFile.GetCropBox(i).Height Then
                     format_unterschiedlich = True
-                    Exit For
                 End If
 
                 'Drehüberwachung
@@ -253,7 +253,7 @@ Module PDF
             .Width = 250
         End With
 
-        With Allgemein.f.DataGridView_drehen.Columns("Drehen")
+        With Allgemein.f.DataGridView_drehen.Columns("drehen")
             .Visible = True
             .Width = 150
         End With

@@ -2,6 +2,13 @@ Imports System.IO.TextReader
 Imports System.Data.OleDb
 Imports System.Data.SqlClient
 ''' <summary>
+''' The database kind in Allgemein.v_db_typ: ADM an Access file, SQL a SQL Server.
+''' </summary>
+Public Enum enum_x_db_typ
+    ADM = 1
+    SQL = 2
+End Enum
+''' <summary>
 ''' All methods share the single connection Allgemein.v_db, and most open and close it on every
 ''' call.
 ''' </summary>
@@ -37,6 +44,7 @@ Public Class class_h_db
         End If
 
         Try
+            If IsNothing(Allgemein.v_db) Then Allgemein.v_db = New OleDbConnection
             Allgemein.v_db.ConnectionString = vconstr
             If Allgemein.v_db.State <> ConnectionState.Open Then
 
