@@ -11,7 +11,9 @@ Public Class Test_signieren
     <Fact>
     Public Sub signieren_schreibt_eine_gültige_signatur()
         Dim xordner As String = ordner()
+        Allgemein.vlog_file_name = xordner & "pdfinfo.log"
         Assert.True(signieren(pdf_erstellen(xordner & "brief.pdf", {A4()}), "geheim"))
+        Assert.Contains(";Info;Digitale Signatur;pdf_signieren();", File.ReadAllText(xordner & "pdfinfo.log"))
         Dim reader As New PdfReader(xordner & "brief_signed.pdf")
         Dim xname As String = reader.AcroFields.GetSignatureNames()(0)
         Dim pk As PdfPkcs7 = reader.AcroFields.VerifySignature(xname)

@@ -44,7 +44,7 @@ Public Class AcroPDPage
     ''' A blank page of xrect's size at xzoom percent, on the clipboard.
     ''' </summary>
     Public Function CopyToClipboard(ByVal xrect As AcroRect, ByVal xx As Short, ByVal xy As Short, ByVal xzoom As Short) As Boolean
-        Dim xbild As New Bitmap(Math.Max(1, (xrect.right - xrect.Left) * xzoom \ 100), Math.Max(1, (xrect.bottom - xrect.Top) * xzoom \ 100))
+        Dim xbild As New Bitmap(Math.Max(1, CInt(xrect.right - xrect.Left) * xzoom \ 100), Math.Max(1, CInt(xrect.bottom - xrect.Top) * xzoom \ 100))
         Using g As Graphics = Graphics.FromImage(xbild)
             g.Clear(Color.White)
         End Using
