@@ -47,25 +47,28 @@ Public Class Class_pdf_info
     End Sub
 
     ''' <summary>
-    ''' The JPEG-coded (DCTDecode) images of the pages' resources, page by page.
+    ''' The JPEG-coded (DCTDecode) images among the file's objects, so also those inside form
+    ''' XObjects; an image that several pages share comes once. Filters before /DCTDecode in a
+    ''' filter array are undone first.
     ''' </summary>
     Public Function ExtractImages(ByVal xdatei As String) As List(Of Image)
         Dim xbilder As New List(Of Image)
         sLastError = ""
         Try
             Dim reader As New PdfReader(xdatei)
-            For i As Integer = 1 To reader.NumberOfPages
-                Dim xresources As PdfDictionary = reader.GetPageN(i).GetAsDict(PdfName.Resources)
-                If IsNothing(xresources) Then Continue For
-                Dim xobjects As PdfDictionary = xresources.GetAsDict(PdfName.Xobject)
-                If IsNothing(xobjects) Then Continue For
-                For Each xname As PdfName In xobjects.Keys
-                    Dim xstream As PrStream = TryCast(PdfReader.GetPdfObject(xobjects.Get(xname)), PrStream)
-                    If IsNothing(xstream) Then Continue For
-                    If PdfName.Image.Equals(xstream.Get(PdfName.Subtype)) AndAlso PdfName.Dctdecode.Equals(xstream.Get(PdfName.Filter)) Then
-                        xbilder.Add(Image.FromStream(New MemoryStream(PdfReader.GetStreamBytesRaw(xstream))))
-                    End If
+            For i As Integer = 1 To reader.XrefSize - 1
+                Dim xstream As PrStream = TryCast(reader.GetPdfObject(i), PrStream)
+                If IsNothing(xstream) OrElse Not PdfName.Image.Equals(xstream.Get(PdfName.Subtype)) Then Continue For
+                Dim xfilter As PdfObject = PdfReader.GetPdfObject(xstream.Get(PdfName.Filter))
+                Dim xfilter_liste As List(Of PdfObject) = If(TypeOf xfilter Is PdfArray, DirectCast(xfilter, PdfArray).ArrayList, New List(Of PdfObject) From {xfilter})
+                If Not PdfName.Dctdecode.Equals(xfilter_liste.Last()) Then Continue For
+                Dim xbytes() As Byte = PdfReader.GetStreamBytesRaw(xstream)
+                For Each xname As PdfObject In xfilter_liste.Take(xfilter_liste.Count - 1)
+                    If PdfName.Ascii85Decode.Equals(xname) Then xbytes = PdfReader.Ascii85Decode(xbytes)
+                    If PdfName.Asciihexdecode.Equals(xname) Then xbytes = PdfReader.AsciiHexDecode(xbytes)
+                    If PdfName.Flatedecode.Equals(xname) Then xbytes = PdfReader.FlateDecode(xbytes)
                 Next
+                xbilder.Add(Image.FromStream(New MemoryStream(xbytes)))
             Next
             reader.Close()
         Catch ex As Exception

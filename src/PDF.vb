@@ -562,8 +562,8 @@ Module PDF
             Dim image01 As Image = Image.FromFile(xdatei)
             y = CSng(image01.Height) 'Höhe in Pixel
             x = CSng(image01.Width)   'Breite in Pixel
-            resolution_x = CSng(image01.HorizontalResolution)  'Horziontale Auflöung Ausdehnung in DPI
-            resolution_y = CSng(image01.VerticalResolution)    'Vertikale Auflösung Ausdehnung in DPI
+            resolution_x = CSng(If(image01.HorizontalResolution = 0, 96, image01.HorizontalResolution))  'Horziontale Auflöung Ausdehnung in DPI
+            resolution_y = CSng(If(image01.VerticalResolution = 0, 96, image01.VerticalResolution))    'Vertikale Auflösung Ausdehnung in DPI
 
             'Ausdehnung in Punkt bei 72 DPI
             y = y / (resolution_y / 72)

@@ -91,6 +91,37 @@ Public Class Test_ausgeben
         End Using
         Assert.True(f.Panel.Visible)
         f.Panel.Visible = False
+        ' The cut copy holds the image inside an imported page (a form XObject).
+        einlesen(xordner & "foto.pdf")
+        klicken(f.TabPage2, f.Button9)
+        einlesen(xordner & "foto_beschnitten.pdf")
+        klicken(f.TabPage1, f.Button7)
+        Assert.Equal("1 Bild wurde extrahiert.", f.Status.Text)
+        Assert.True(File.Exists(xordner & "foto_beschnitten_0.jpg"))
+        f.Panel.Visible = False
+        ' The same image under the filter array [/ASCIIHexDecode /DCTDecode].
+        Dim reader As New PdfReader(xordner & "foto.pdf")
+        Dim xobjects As PdfDictionary = reader.GetPageN(1).GetAsDict(PdfName.Resources).GetAsDict(PdfName.Xobject)
+        Dim xstream As PrStream = CType(PdfReader.GetPdfObject(xobjects.Get(xobjects.Keys.First())), PrStream)
+        xstream.SetData(Text.Encoding.ASCII.GetBytes(BitConverter.ToString(PdfReader.GetStreamBytesRaw(xstream)).Replace("-", "") & ">"), False)
+        xstream.Put(PdfName.Filter, New PdfArray(New List(Of PdfObject) From {PdfName.Asciihexdecode, PdfName.Dctdecode}))
+        Dim stamper As New PdfStamper(reader, New FileStream(xordner & "hex.pdf", FileMode.Create))
+        stamper.Close()
+        einlesen(xordner & "hex.pdf")
+        klicken(f.TabPage1, f.Button7)
+        Assert.Equal("1 Bild wurde extrahiert.", f.Status.Text)
+        Using xbild_hex As Image = Image.FromFile(xordner & "hex_0.jpg")
+            Assert.Equal(New Size(300, 150), xbild_hex.Size)
+        End Using
+        f.Panel.Visible = False
+    End Sub
+
+    <Fact>
+    Public Sub pdf_aus_bild_ohne_auflösung_nimmt_96_dpi()
+        Dim f As start = starten()
+        Dim xordner As String = ordner()
+        PDF.pdf_from_image(jpeg_erstellen(xordner & "ohne.jpg", 300, 200, 1, 0))
+        Assert.Equal({"225x150"}, seitenformate(xordner & "ohne.pdf"))
     End Sub
 
     <Fact>

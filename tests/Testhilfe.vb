@@ -79,16 +79,16 @@ Module Testhilfe
         Return xliste.ToArray()
     End Function
 
-    Public Function jpeg_erstellen(xdatei As String, xbreite As Integer, xhoehe As Integer, xdpi As Integer) As String
+    Public Function jpeg_erstellen(xdatei As String, xbreite As Integer, xhoehe As Integer, xdpi As Integer, Optional xeinheit As Byte = 1) As String
         Using xbild As New Bitmap(xbreite, xhoehe)
             Using g As Graphics = Graphics.FromImage(xbild)
                 g.Clear(Color.Orange)
             End Using
             xbild.Save(xdatei, Imaging.ImageFormat.Jpeg)
         End Using
-        ' libgdiplus leaves the JFIF density unset: write units (dots per inch) and density.
+        ' libgdiplus leaves the JFIF density unset: write units (1 dots per inch, 0 none) and density.
         Dim xbytes() As Byte = File.ReadAllBytes(xdatei)
-        xbytes(13) = 1
+        xbytes(13) = xeinheit
         xbytes(14) = CByte(xdpi \ 256) : xbytes(15) = CByte(xdpi Mod 256)
         xbytes(16) = xbytes(14) : xbytes(17) = xbytes(15)
         File.WriteAllBytes(xdatei, xbytes)
