@@ -145,9 +145,9 @@ Module Allgemein
                 f.stamper_under.Checked = True
             End If
 
-            ' CBool accepts "True", "False" or numeric text, where nonzero means checked. Any
-            ' other text, including an empty entry, throws here.
-            If CBool(Class_h.ini_einlesen(vini_datei, "cert_visible")) Then
+            ' CBool accepts "True", "False" or numeric text, where nonzero means checked. A
+            ' missing or empty entry leaves it unchecked; any other text throws here.
+            If Len(Class_h.ini_einlesen(vini_datei, "cert_visible")) > 0 AndAlso CBool(Class_h.ini_einlesen(vini_datei, "cert_visible")) Then
                 f.cert_visible.Checked = True
             Else
                 f.cert_visible.Checked = False
@@ -587,8 +587,8 @@ End Module
 Public Class Class_Allgemein
 
     ''' <summary>
-    ''' This clips the form to a rectangle with corners of radius r, and paints WhiteSmoke and
-    ''' DarkGray strips as a shadow of width voffset_schatten.
+    ''' This clips the form to a rectangle with corners of radius r, and paints WhiteSmoke strips
+    ''' and DarkGray to WhiteSmoke gradients as a shadow of width voffset_schatten.
     ''' </summary>
     Sub form_rounded_corners(ByVal f As Form, ByVal r As Integer, ByVal e As PaintEventArgs)
 
@@ -621,6 +621,7 @@ Public Class Class_Allgemein
 
         ' Set the window region to the rounded rectangle.
         f.Region = New Region(mGraphicPath)
+        mGraphicPath.Dispose()
         ' Pixels painted WhiteSmoke become see-through, which is why the shadow's outer corners
         ' below are filled with WhiteSmoke.
         f.TransparencyKey = Color.WhiteSmoke
@@ -645,7 +646,8 @@ Public Class Class_Allgemein
         Dim GradientBrush_vertical As New System.Drawing.Drawing2D.LinearGradientBrush(mRect, Color.DarkGray, Color.WhiteSmoke, Drawing2D.LinearGradientMode.Vertical)
 
 
-        e.Graphics.FillRectangle(Brushes.DarkGray, mRect)
+        e.Graphics.FillRectangle(GradientBrush_vertical, mRect)
+        GradientBrush_vertical.Dispose()
 
 
         ' Create a rectangle.
@@ -654,7 +656,8 @@ Public Class Class_Allgemein
         ' Create the gradient brush.
         Dim GradientBrush_horizontal As New System.Drawing.Drawing2D.LinearGradientBrush(mRect, Color.DarkGray, Color.WhiteSmoke, Drawing2D.LinearGradientMode.Horizontal)
 
-        e.Graphics.FillRectangle(Brushes.DarkGray, mRect)
+        e.Graphics.FillRectangle(GradientBrush_horizontal, mRect)
+        GradientBrush_horizontal.Dispose()
 
     End Sub
     ''' <summary>

@@ -80,6 +80,8 @@ Public Class Class_pdf_sign
             If cert_image <> "" Then
                 If Not File.Exists(cert_image) Then
                     sLastError = "Image " + cert_image + " nicht vorhanden."
+                    ' Nothing is signed: the stamper is not closed below.
+                    stamper = Nothing
                     Return False
                 End If
                 Try
@@ -104,11 +106,13 @@ Public Class Class_pdf_sign
             Try
                 If Not IsNothing(stamper) Then
                     ' The signature is computed and the output written only when the stamper
-                    ' closes, after Return True has been evaluated.
+                    ' closes, after Return True has been evaluated; a failure here turns the
+                    ' result into False.
                     stamper.Close()
                 End If
             Catch ex As Exception
-
+                If sLastError = "" Then sLastError = ex.Message
+                SignPdf = False
             End Try
             If Not IsNothing(outputStream) Then outputStream.Close()
         End Try

@@ -394,6 +394,7 @@ Module PDF
                         ' and 30 down.
                         cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_height_real + offsetx_cut_left, -cropbox_width_real + offsety_cut_top)
                     Case Else
+                        MsgBox("Ungültige Rotation: " & page_rotation)
                 End Select
 
             Next
@@ -419,6 +420,7 @@ Module PDF
         Dim writer As iTextSharp.text.pdf.PdfWriter = Nothing
         Dim page As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim cb As iTextSharp.text.pdf.PdfContentByte = Nothing
+        Dim xausgabe As System.IO.FileStream = Nothing
         Try
             If Len(Allgemein.f.merge_ausgabe.Text) = 0 Then
                 cl_pdf.status("Es wurde keine Ausgabedatei gewählt.", True)
@@ -440,7 +442,8 @@ Module PDF
             doc = New iTextSharp.text.Document()
             ' The output file is created, and an existing one overwritten, before any source file
             ' is read.
-            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New System.IO.FileStream(xdatei_ausgabe, System.IO.FileMode.Create))
+            xausgabe = New System.IO.FileStream(xdatei_ausgabe, System.IO.FileMode.Create)
+            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, xausgabe)
 
             With doc
                 .AddAuthor("")
@@ -503,11 +506,8 @@ Module PDF
                             cropbox_width_real = cropbox_x * -1
 
                         Case 270
-                            ' For 270 the horizontal shift is the space to the right of the crop
-                            ' box: page width minus crop width minus Left. page_height_0 holds
-                            ' GetPageSize().Width. Example: page 595 wide, crop Left 20, width 555
-                            ' gives 20.
-                            cropbox_height_real = CSng(page_height_0 - cropbox_width - cropbox_x)
+                            ' As in pdf_cut: the content is shifted down by the crop box's Left.
+                            cropbox_height_real = cropbox_x
                             cropbox_width_real = cropbox_y
                         Case Else
                             cropbox_height_real = cropbox_x
@@ -549,6 +549,9 @@ Module PDF
 
         Catch ex As Exception
             cl_pdf.status(Err.Description, True)
+        Finally
+            ' A run that stops early leaves the output incomplete, but the file is released.
+            If Not IsNothing(xausgabe) Then xausgabe.Close()
         End Try
 
     End Sub
@@ -564,6 +567,7 @@ Module PDF
             x = CSng(image01.Width)   'Breite in Pixel
             resolution_x = CSng(If(image01.HorizontalResolution = 0, 96, image01.HorizontalResolution))  'Horziontale Auflöung Ausdehnung in DPI
             resolution_y = CSng(If(image01.VerticalResolution = 0, 96, image01.VerticalResolution))    'Vertikale Auflösung Ausdehnung in DPI
+            image01.Dispose()
 
             'Ausdehnung in Punkt bei 72 DPI
             y = y / (resolution_y / 72)
@@ -571,7 +575,7 @@ Module PDF
             ' / 72) = 595.2 pt, about the width of A4.
             x = x / (resolution_x / 72)
 
-            Dim pdf As String = Replace(xdatei, ".jpg", ".pdf")
+            Dim pdf As String = System.IO.Path.ChangeExtension(xdatei, ".pdf")
             Dim doc As New iTextSharp.text.Document
             Dim writer As iTextSharp.text.pdf.PdfWriter = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New System.IO.FileStream(pdf, System.IO.FileMode.Create))
 
@@ -771,7 +775,7 @@ Module PDF
                             cropbox_width_real = cropbox_x * -1
 
                         Case 270
-                            cropbox_height_real = CSng(page_height_0 - cropbox_width - cropbox_x)
+                            cropbox_height_real = cropbox_x
                             cropbox_width_real = cropbox_y
                         Case Else
                             cropbox_height_real = cropbox_x
@@ -829,6 +833,7 @@ Module PDF
         Dim writer As iTextSharp.text.pdf.PdfWriter = Nothing
         Dim page As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim cb As iTextSharp.text.pdf.PdfContentByte = Nothing
+        Dim xausgabe As System.IO.FileStream = Nothing
         Dim destination_format_width_mm As Single
         Dim destination_format_height_mm As Single
 
@@ -909,7 +914,8 @@ Module PDF
 
             Dim pages_no As Integer = PDFFile.NumberOfPages
             doc = New iTextSharp.text.Document()
-            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New System.IO.FileStream(directory & filename, System.IO.FileMode.Create))
+            xausgabe = New System.IO.FileStream(directory & filename, System.IO.FileMode.Create)
+            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, xausgabe)
 
             With doc
                 .AddAuthor("")
@@ -1203,13 +1209,15 @@ Module PDF
                 ' considered for enlarging.
                 If faktor = 1 Then
                     If page_width < page_width_default Or page_height < page_height_default Then
+                        ' When the other side already fills the target, the smaller ratio keeps
+                        ' the page at its size instead of pushing that side past the target.
                         'Breite kleiner
                         If page_width < page_width_default And page_height <= page_height_default Then
-                            faktor = CSng(page_width_default / page_width)
+                            faktor = CSng(Math.Min(page_width_default / page_width, page_height_default / page_height))
                         End If
                         'Höhe kleiner
                         If page_width >= page_width_default And page_height < page_height_default Then
-                            faktor = CSng(page_height_default / page_height)
+                            faktor = CSng(Math.Min(page_height_default / page_height, page_width_default / page_width))
                         End If
 
                         'ungl Verhältnis quer und hoch ungleich
@@ -1265,6 +1273,9 @@ Module PDF
 
         Catch ex As Exception
             cl_pdf.status(Err.Description, True)
+        Finally
+            ' A run that stops early leaves the output incomplete, but the file is released.
+            If Not IsNothing(xausgabe) Then xausgabe.Close()
         End Try
     End Sub
 
@@ -1280,6 +1291,7 @@ Module PDF
         Dim writer As iTextSharp.text.pdf.PdfWriter = Nothing
         Dim page As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim cb As iTextSharp.text.pdf.PdfContentByte = Nothing
+        Dim xausgabe As System.IO.FileStream = Nothing
 
 
         Try
@@ -1316,7 +1328,8 @@ Module PDF
 
             Dim pages_no As Integer = PDFFile.NumberOfPages
             doc = New iTextSharp.text.Document()
-            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, New System.IO.FileStream(directory & filename, System.IO.FileMode.Create))
+            xausgabe = New System.IO.FileStream(directory & filename, System.IO.FileMode.Create)
+            writer = iTextSharp.text.pdf.PdfWriter.GetInstance(doc, xausgabe)
 
             With doc
                 .AddAuthor("")
@@ -1463,6 +1476,9 @@ Module PDF
 
         Catch ex As Exception
             cl_pdf.status(Err.Description, True)
+        Finally
+            ' A run that stops early leaves the output incomplete, but the file is released.
+            If Not IsNothing(xausgabe) Then xausgabe.Close()
         End Try
 
     End Sub
@@ -1696,7 +1712,10 @@ Module PDF
                 For i As Integer = 0 To anz - 1
                     image1 = xbilder(i)
                     Dim image2 = New Bitmap(image1)
-                    image2.Save(Replace(xdatei_quelle, ".pdf", "_" & i & ".jpg"), System.Drawing.Imaging.ImageFormat.Jpeg)
+                    image2.Save(System.IO.Path.ChangeExtension(xdatei_quelle, Nothing) & "_" & i & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
+                    image2.Dispose()
+                    ' The first image stays in the panel.
+                    If i > 0 Then image1.Dispose()
                 Next
             Else
                 cl_info.status("PDF-Datei enthält keine Bilder.", True)
@@ -1796,6 +1815,8 @@ Module PDF
                 PDFFile = New iTextSharp.text.pdf.PdfReader(xdatei)
             Catch ex As Exception
                 cl_pdf.status(Err.Description, True)
+                System.Windows.Forms.Application.UseWaitCursor = False
+                Allgemein.f.Cursor = Cursors.Default
                 Exit Sub
             End Try
             Dim page_rotation As Integer = 0
@@ -1983,6 +2004,7 @@ Module PDF
 
                 image1 = Bitmap.GetThumbnailImage(xnew_width, xnew_height, Nothing, Nothing)
                 vorschau_bmp = New Bitmap(xnew_width + 7, xnew_height + 7, Imaging.PixelFormat.Format32bppArgb)
+                If Not IsNothing(Allgemein.f.Vorschau.Image) Then Allgemein.f.Vorschau.Image.Dispose()
                 Allgemein.f.Vorschau.Image = vorschau_bmp
                 Allgemein.f.Vorschau.Width = xnew_width
                 Allgemein.f.Vorschau.Height = xnew_height
@@ -1990,8 +2012,10 @@ Module PDF
                 xgraphics = Graphics.FromImage(vorschau_bmp)
                 xgraphics.DrawImage(image1, 0, 0, xnew_width, xnew_height)
                 xgraphics.Dispose()
-                app.Close()
+                image1.Dispose()
+                Bitmap.Dispose()
             End If
+            app.Close()
         Catch ex As Exception
             Exit Function
         End Try

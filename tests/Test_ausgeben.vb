@@ -22,7 +22,16 @@ Public Class Test_ausgeben
         klicken(f.TabPage5, f.Button14)
         Assert.StartsWith("Ungültige Seitenangabe, max. 3 Seiten", f.Status.Text)
         Assert.False(File.Exists(xordner & "drei_split.pdf"))
+        ' A page turned by 270 degrees is shifted by its crop box's own Left (10), as in the cut copy.
+        einlesen(quer_270(xordner))
+        f.Split_pages.Text = "1"
+        klicken(f.TabPage5, f.Button14)
+        Assert.Contains("q 0 1 -1 0 800 -10 cm", Text.Encoding.ASCII.GetString(New PdfReader(xordner & "quer_split.pdf").GetPageContent(1)))
     End Sub
+
+    Private Function quer_270(xordner As String) As String
+        Return pdf_erstellen(xordner & "quer.pdf", {A4().Rotate().Rotate().Rotate()}, New iTextSharp.text.Rectangle(10, 30, 500, 800))
+    End Function
 
     <Fact>
     Public Sub format_ändern_auf_a4_hoch()
@@ -31,6 +40,9 @@ Public Class Test_ausgeben
         einlesen(pdf_erstellen(xordner & "a3.pdf", {A3(), A3(), A3()}))
         f.ReSize_A4.Checked = True
         f.ReSize_hoch.Checked = True
+        f.border_mm.Text = "x"
+        klicken(f.TabPage4, f.Button8)
+        Assert.Equal("Ungültiger Wert (Rand mm)", f.Status.Text)
         f.border_mm.Text = ""
         klicken(f.TabPage4, f.Button8)
         Assert.Equal({"595x842", "595x842", "595x842"}, seitenformate(xordner & "a3_A4_hoch.pdf"))
@@ -43,6 +55,10 @@ Public Class Test_ausgeben
         Assert.Equal("595x842", seitenformate(xordner & "a3_A4_hoch.pdf")(0))
         Dim xfaktor As Double = Math.Round((595 - 2 * PDF.pdf_mm_to_dot(10)) / 842, 5)
         Assert.Contains("q " & xfaktor.ToString(Globalization.CultureInfo.InvariantCulture) & " 0 0 ", Text.Encoding.ASCII.GetString(reader.GetPageContent(1)))
+        ' A page as wide as A4 but less high already fills the width and is not enlarged.
+        einlesen(pdf_erstellen(xordner & "schmal.pdf", {New iTextSharp.text.Rectangle(595, 700)}))
+        klicken(f.TabPage4, f.Button8)
+        Assert.Contains("q 1 0 0 1 0 0 cm", Text.Encoding.ASCII.GetString(New PdfReader(xordner & "schmal_A4_hoch.pdf").GetPageContent(1)))
     End Sub
 
     <Fact>
@@ -55,6 +71,12 @@ Public Class Test_ausgeben
         f.DataGridView_drehen.Rows(1).Cells("drehen").Value = 90
         klicken(f.TabPage8, f.btn_drehen)
         Assert.Equal({"595x842", "842x595", "595x842"}, seitenformate(xordner & "drei_rotate.pdf"))
+        einlesen(pdf_erstellen(xordner & "crop.pdf", {A4()}, New iTextSharp.text.Rectangle(20, 30, 575, 812)))
+        f.DataGridView_drehen.Rows(0).Cells("drehen").Value = 90
+        klicken(f.TabPage8, f.btn_drehen)
+        Assert.Equal("PDF ist beschnitten  (Cropbox, Seite 1).", f.Status.Text)
+        Using New FileStream(xordner & "crop_rotate.pdf", FileMode.Open, FileAccess.ReadWrite, FileShare.None)
+        End Using
     End Sub
 
     <Fact>
@@ -70,8 +92,18 @@ Public Class Test_ausgeben
         f.merge_ausgabe.Text = xordner & "alle.pdf"
         f.TabControl1.SelectedTab = f.TabPage6
         GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f.pdf_merge_DataGridView1, {New DataGridViewCellEventArgs(f.Entfernen.Index, 2)})
+        File.WriteAllText(xordner & "kaputt.pdf", "kein PDF")
+        dt_pdf_merge.Rows.Add(Nothing, xordner & "kaputt.pdf")
+        klicken(f.TabPage6, f.Button11)
+        Assert.Equal(Color.Red, f.Status.ForeColor)
+        dt_pdf_merge.Rows.RemoveAt(2)
         klicken(f.TabPage6, f.Button11)
         Assert.Equal({"595x842", "595x842", "842x1191"}, seitenformate(xordner & "alle.pdf"))
+        dt_pdf_merge.Rows.Add(Nothing, quer_270(xordner))
+        f.merge_ausgabe.Text = xordner & "mit_quer.pdf"
+        klicken(f.TabPage6, f.Button11)
+        Assert.Contains("q 0 1 -1 0 800 -10 cm", Text.Encoding.ASCII.GetString(New PdfReader(xordner & "mit_quer.pdf").GetPageContent(4)))
+        dt_pdf_merge.Rows.RemoveAt(2)
         dt_pdf_merge.Rows.RemoveAt(1)
         klicken(f.TabPage6, f.Button11)
         Assert.Equal("Es wurde nur eine Datei gewählt.", f.Status.Text)
@@ -113,6 +145,21 @@ Public Class Test_ausgeben
         Using xbild_hex As Image = Image.FromFile(xordner & "hex_0.jpg")
             Assert.Equal(New Size(300, 150), xbild_hex.Size)
         End Using
+        f.Panel.Visible = False
+    End Sub
+
+    <Fact>
+    Public Sub grosse_endungen_überschreiben_die_quelle_nicht()
+        Dim f As start = starten()
+        Dim xordner As String = ordner()
+        PDF.pdf_from_image(jpeg_erstellen(xordner & "FOTO.JPG", 300, 150, 150))
+        Assert.Equal({"144x72"}, seitenformate(xordner & "FOTO.pdf"))
+        File.Move(xordner & "FOTO.pdf", xordner & "SCAN.PDF")
+        f.datei.Text = xordner & "SCAN.PDF"
+        klicken(f.TabPage1, f.Button7)
+        Assert.Equal("1 Bild wurde extrahiert.", f.Status.Text)
+        Assert.True(File.Exists(xordner & "SCAN_0.jpg"))
+        Assert.Equal({"144x72"}, seitenformate(xordner & "SCAN.PDF"))
         f.Panel.Visible = False
     End Sub
 

@@ -1,9 +1,9 @@
 Public Class Test_signieren
 
-    Private Function signieren(xdatei As String, xpasswort As String) As Boolean
+    Private Function signieren(xdatei As String, xpasswort As String, Optional xpfx As String = "test.pfx") As Boolean
         Dim f As start = starten()
         f.datei.Text = xdatei
-        f.cert_pfx.Text = Class_h.programm_verzeichnis & "test.pfx"
+        f.cert_pfx.Text = Class_h.programm_verzeichnis & xpfx
         f.cert_pwd.Text = xpasswort
         Return PDF.pdf_signieren()
     End Function
@@ -29,6 +29,9 @@ Public Class Test_signieren
         Assert.False(File.Exists(xordner & "brief_signed.pdf"))
         Assert.False(signieren(xordner & "brief.pdf", "falsch"))
         Assert.StartsWith("Zertifikat ", Allgemein.f.Status.Text)
+        ' An EC key loads, but the signature cannot be computed with it.
+        Assert.False(signieren(xordner & "brief.pdf", "geheim", "test_ec.pfx"))
+        Assert.Equal(Color.Red, Allgemein.f.Status.ForeColor)
     End Sub
 
     <Fact>

@@ -25,6 +25,9 @@ Public Class Test_start
             Assert.True(f.cert_visible.Checked)
             Assert.Equal("25", f.stamp_image_x.Text)
             Assert.True(f.stamper_under.Checked)
+            File.WriteAllText(xini, "cert_reason=Freigabe" & vbCrLf)
+            Assert.True(Allgemein.start_01())
+            Assert.False(f.cert_visible.Checked)
         Finally
             File.WriteAllText(xini, xalt)
             Assert.True(Allgemein.start_01())
