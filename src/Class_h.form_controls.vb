@@ -120,10 +120,6 @@ Public Class Class_h_form_controls
             xcontrol = xf.GetNextControl(xf, True)
             While Not xcontrol Is Nothing
 
-                xcontrol = xf.GetNextControl(xcontrol, True)
-
-                ' At the end of the walk xcontrol is Nothing; typ_get then returns an empty
-                ' string, so nothing is drawn for it.
                 If typ_get(xcontrol) = "TextBox" Then
 
                     t = xcontrol
@@ -145,6 +141,8 @@ Public Class Class_h_form_controls
                         t.Height + 1))
 
                 End If
+
+                xcontrol = xf.GetNextControl(xcontrol, True)
 
             End While
 
@@ -268,6 +266,7 @@ Public Class Class_h_form_controls
             g.DrawArc(borderPen, x + width - 2 * xradius, y, xradius * 2, xradius * 2, 270, 90)
             g.DrawArc(borderPen, x, y + height - 2 * xradius, xradius * 2, xradius * 2, 90, 90)
             g.DrawArc(borderPen, x + width - 2 * xradius, y + height - 2 * xradius, xradius * 2, xradius * 2, 0, 90)
+            borderPen.Dispose()
 
         Catch ex As Exception
         End Try

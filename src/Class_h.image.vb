@@ -45,6 +45,8 @@ Public Class class_h_image
                         New Rectangle(0, 0, xwidth, xheight), _
                         New Rectangle(0, 0, myPicture.Width, myPicture.Height), _
                         GraphicsUnit.Pixel)
+            g.Dispose()
+            myPicture.Dispose()
 
             ' The result is assigned before saving, so a failing save still returns the resized
             ' bitmap while the error is shown or logged.
@@ -123,6 +125,7 @@ Public Class class_h_image
             ' GetThumbnailImage uses a thumbnail embedded in the file when one exists and scales
             ' that instead of the full image.
             Dim myThumbnail As Image = myPicture.GetThumbnailImage(xwidth, xheight, Nothing, IntPtr.Zero)
+            myPicture.Dispose()
 
             thumbnail = myThumbnail
 
@@ -175,6 +178,8 @@ Public Class class_h_image
             ' Graphics.Save only records the drawing state; the file is written by myPicture.Save
             ' below.
             grafic.Save()
+            grafic.Dispose()
+            logo_bitmap.Dispose()
 
             overlay = myPicture
 

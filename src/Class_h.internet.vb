@@ -104,7 +104,6 @@ Public Class Class_h_internet
             If xhtml Then
 
                 Dim plainView = AlternateView.CreateAlternateViewFromString(xbody_html, Nothing, "text/html")
-                message.AlternateViews.Add(plainView)
 
                 ' http://www.codeproject.com/KB/aspnet/embeddedimageinhtmlemail.aspx
                 ' http://www.4guysfromrolla.com/articles/042702-1.aspx
@@ -115,6 +114,8 @@ Public Class Class_h_internet
                     message.AlternateViews.Add(plainView2)
 
                 End If
+                ' Mail clients prefer the last alternative, so the HTML view follows the plain text.
+                message.AlternateViews.Add(plainView)
 
                 If xembedded_image <> "" Then
 

@@ -512,9 +512,9 @@ Public Class Class_h_internet_GoogleMaps
     Public Shared Function url_geocode(ByVal xstraße As String, ByVal xhnr As String, ByVal xplz As String, ByVal xort As String, Optional ByVal xlanguage As String = "de", Optional ByVal xRegion As String = "AT", Optional ByVal xsensor As Boolean = False) As String
         Dim retu As String = ""
         retu = "http://maps.google.com/maps/api/geocode/xml?"
-        ' Example: street "Main", number "5", postal code "1010" and city "Town" give address=Main
-        ' 5,1010 Town. Unlike url_direction, spaces are not replaced here.
-        retu = retu & "address=" & xstraße & " " & xhnr & "," & xplz & " " & xort
+        ' Example: street "Main", number "5", postal code "1010" and city "Town" give
+        ' address=Main%205%2C1010%20Town; "&", "#" and "+" in a value are escaped too.
+        retu = retu & "address=" & Uri.EscapeDataString(xstraße & " " & xhnr & "," & xplz & " " & xort)
         If xlanguage <> "" Then
             retu = retu & "&language=" & xlanguage
         End If
@@ -547,9 +547,9 @@ Public Class Class_h_internet_GoogleMaps
     Public Shared Function url_direction(ByVal xoptimize As Boolean, ByVal xsource As String, ByVal xdestination As String, ByVal xwaypoints As String, Optional ByVal xunits As String = "metric", Optional ByVal xlanguage As String = "de", Optional ByVal xmode As String = "driving", Optional ByVal xsensor As Boolean = False) As String
         Dim retu As String = ""
         retu = "http://maps.google.com/maps/api/directions/xml?"
-        ' Only spaces become "+". All other characters go into the URL unchanged.
-        retu = retu & "origin=" & Replace(xsource, " ", "+")
-        retu = retu & "&destination=" & Replace(xdestination, " ", "+")
+        ' Spaces become "+"; other characters that a query value cannot hold are escaped.
+        retu = retu & "origin=" & Replace(Uri.EscapeDataString(xsource), "%20", "+")
+        retu = retu & "&destination=" & Replace(Uri.EscapeDataString(xdestination), "%20", "+")
         If xmode <> "" Then
             retu = retu & "&mode=" & xmode
         End If
@@ -563,6 +563,10 @@ Public Class Class_h_internet_GoogleMaps
                 retu = retu & "optimize:true|"
             End If
             retu = retu & xwaypoints
+        End If
+
+        If xunits <> "" Then
+            retu = retu & "&units=" & xunits
         End If
 
         If xlanguage <> "" Then

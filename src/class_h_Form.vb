@@ -59,6 +59,7 @@ Public Class Class_h_Form
             gp.AddArc(0, 0, r_w, r_w, 180, 90)
 
             f.Region = New Region(gp)
+            gp.Dispose()
             ' Pixels painted WhiteSmoke become see-through, which is why the strips below are
             ' filled with exactly that colour.
             f.TransparencyKey = Color.WhiteSmoke
@@ -79,13 +80,15 @@ Public Class Class_h_Form
 
             rec = New Rectangle(Allgemein.voffset_schatten, f.Height - Allgemein.voffset_schatten, f.Width, f.Height)
             Dim lgradb As New System.Drawing.Drawing2D.LinearGradientBrush(rec, Color.DarkGray, Color.WhiteSmoke, System.Drawing.Drawing2D.LinearGradientMode.Vertical)
-            ' The bottom and right strips, starting voffset_schatten in, are painted DarkGray as
-            ' the shadow.
-            e.Graphics.FillRectangle(Brushes.DarkGray, rec)
+            ' The bottom and right strips, starting voffset_schatten in, are painted with a
+            ' DarkGray to WhiteSmoke gradient as the shadow.
+            e.Graphics.FillRectangle(lgradb, rec)
+            lgradb.Dispose()
 
             rec = New Rectangle(f.Width - Allgemein.voffset_schatten, Allgemein.voffset_schatten, f.Width, f.Height)
             Dim lgradbg As New System.Drawing.Drawing2D.LinearGradientBrush(rec, Color.DarkGray, Color.WhiteSmoke, System.Drawing.Drawing2D.LinearGradientMode.Horizontal)
-            e.Graphics.FillRectangle(Brushes.DarkGray, rec)
+            e.Graphics.FillRectangle(lgradbg, rec)
+            lgradbg.Dispose()
 
         Catch ex As Exception
         End Try

@@ -112,6 +112,7 @@ Public Class class_h_db
             Class_h.error_description = Err.Description
 
             Class_h_log.write_log(Allgemein.vlog_eventlog, Allgemein.vlog_file, Allgemein.vlog_table, True, "get_double()", xsql, Err.Description)
+            db_close()
 
         End Try
 
@@ -152,6 +153,7 @@ Public Class class_h_db
             Class_h.error_description = Err.Description
 
             Class_h_log.write_log(Allgemein.vlog_eventlog, Allgemein.vlog_file, Allgemein.vlog_table, True, "get_boolean()", xsql, Err.Description)
+            db_close()
 
         End Try
 
@@ -180,9 +182,11 @@ Public Class class_h_db
 
             get_cmd.Connection = Allgemein.v_db
 
-            If Not IsDBNull(get_cmd.ExecuteScalar) Then
+            ' No row gives Nothing, which keeps the default as DBNull does.
+            Dim xwert As Object = get_cmd.ExecuteScalar
+            If Not IsDBNull(xwert) AndAlso Not IsNothing(xwert) Then
 
-                vrückgabewert = get_cmd.ExecuteScalar
+                vrückgabewert = xwert
             End If
 
             db_close()
@@ -191,6 +195,7 @@ Public Class class_h_db
             Class_h.error_description = Err.Description
 
             Class_h_log.write_log(Allgemein.vlog_eventlog, Allgemein.vlog_file, Allgemein.vlog_table, True, "get_date()", xsql, Err.Description)
+            db_close()
 
         End Try
 
@@ -231,6 +236,7 @@ Public Class class_h_db
 
             Class_h.error_description = Err.Description
             Class_h_log.write_log(Allgemein.vlog_eventlog, Allgemein.vlog_file, Allgemein.vlog_table, True, "get_sring()", xsql, Err.Description)
+            db_close()
 
         End Try
 
@@ -335,8 +341,8 @@ Public Class class_h_db
             Class_h_log.write_log(Allgemein.vlog_eventlog, Allgemein.vlog_file, Allgemein.vlog_table, True, "dv_execute()", "SQL: " + xsql, Err.Description)
             Class_h.error_description = Err.Description
             viserfolgreich = -1
-            ' Closes even a caller-owned connection after an error.
-            db_close()
+            ' A connection the caller opened (xopen True) stays open for the caller.
+            If xopen = False Then db_close()
 
         Finally
             If xopen = False Then db_close()
@@ -373,8 +379,8 @@ Public Class class_h_db
                     If LCase(vfeld) <> LCase(xid_feld) Then
 
                         ' DateTime columns get a date literal and String columns a quoted text.
-                        ' Every other type, Boolean included, goes through sql_zahl with 2
-                        ' decimals, so True becomes -1.00.
+                        ' A Boolean goes through sql_zahl with 2 decimals, so True becomes -1.00;
+                        ' every other type is written in full with a decimal point.
                         Select Case dt.Columns(col_index).DataType.Name
 
                             Case "DateTime"
@@ -395,8 +401,10 @@ Public Class class_h_db
 
                                 If IsDBNull(dt.Rows(row_index).Item(col_index)) Then
                                     vinsert_wert = " Null,"
-                                Else
+                                ElseIf dt.Columns(col_index).DataType.Name = "Boolean" Then
                                     vinsert_wert = sql_zahl(dt.Rows(row_index).Item(col_index), 2) + ","
+                                Else
+                                    vinsert_wert = Convert.ToString(dt.Rows(row_index).Item(col_index), System.Globalization.CultureInfo.InvariantCulture) + ","
                                 End If
 
 
@@ -414,9 +422,8 @@ Public Class class_h_db
                 vsqlupdate = Left(vsqlupdate, Len(vsqlupdate) - 1)
 
 
-                ' The key value is appended unquoted, so it must be numeric. Under a comma-decimal
-                ' culture, id 7, name Abc and amount 3.5 give: UPDATE t SET name = 'Abc',amount =
-                ' 3.50 WHERE id = 7.
+                ' The key value is appended unquoted, so it must be numeric. Example: id 7, name
+                ' Abc and amount 3.5 give: UPDATE t SET name = 'Abc',amount = 3.5 WHERE id = 7.
                 If db_execute("UPDATE " & xtabelle & " SET " & vsqlupdate & " WHERE " & xid_feld & " = " & dt.Rows(row_index).Item(xid_feld), False) = -1 Then Exit Function
 
             Next
@@ -487,8 +494,7 @@ Public Class class_h_db
     End Function
 
     ''' <summary>
-    ''' Assumes a culture with a comma decimal separator and a dot group separator: 1234.5 with 2
-    ''' places formats as 1.234,50, loses the dot, and the comma becomes a point, giving 1234.50.
+    ''' Always writes a decimal point, whatever the culture: 1234.5 with 2 places gives 1234.50.
     ''' Only 0 to 5 places map to a fixed pattern.
     ''' </summary>
     Public Shared Function sql_zahl(ByVal xzahl As Double, ByVal xkommastellen As Byte) As String
@@ -519,7 +525,7 @@ Public Class class_h_db
 
         End Select
 
-        visql = Replace(Replace(Format(xzahl, vformat), ".", ""), ",", ".")
+        visql = xzahl.ToString(vformat, System.Globalization.CultureInfo.InvariantCulture)
 
         Return visql
 
