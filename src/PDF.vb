@@ -327,18 +327,11 @@ Module PDF
 
 
                 Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
-                Dim page_width_cs As Double = PDFFile.GetPageSize(i).Width
-                Dim page_height_cs As Double = PDFFile.GetPageSize(i).Height
-                Dim page_width_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Width
-                Dim page_height_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Height
 
                 Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                 Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
-                Dim cropbox_x_right As Single = PDFFile.GetCropBox(i).Right
-                Dim cropbox_y_top As Single = PDFFile.GetCropBox(i).Top
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
-                Dim cropbox_rotation As Single = PDFFile.GetCropBox(i).Rotation
 
                 Dim cropbox_height_real As Single
                 Dim cropbox_width_real As Single
@@ -483,18 +476,11 @@ Module PDF
 
 
                     Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
-                    Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
-                    Dim page_height_cs As Double = PDFFile.GetPageSize(i).Height
-                    Dim page_width_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Width
-                    Dim page_height_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Height
 
                     Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                     Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                     Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
-                    Dim cropbox_x_right As Single = PDFFile.GetCropBox(i).Right
-                    Dim cropbox_y_top As Single = PDFFile.GetCropBox(i).Top
                     Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
-                    Dim cropbox_rotation As Single = PDFFile.GetCropBox(i).Rotation
 
                     Dim cropbox_height_real As Single
                     Dim cropbox_width_real As Single
@@ -751,19 +737,11 @@ Module PDF
 
 
                     Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
-                    ' page_height_0 holds the page width.
-                    Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
-                    Dim page_height_cs As Double = PDFFile.GetPageSize(i).Height
-                    Dim page_width_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Width
-                    Dim page_height_rotated_cs As Double = PDFFile.GetPageSizeWithRotation(i).Height
 
                     Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                     Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                     Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
-                    Dim cropbox_x_right As Single = PDFFile.GetCropBox(i).Right
-                    Dim cropbox_y_top As Single = PDFFile.GetCropBox(i).Top
                     Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
-                    Dim cropbox_rotation As Single = PDFFile.GetCropBox(i).Rotation
 
                     Dim cropbox_height_real As Single
                     Dim cropbox_width_real As Single
@@ -963,16 +941,11 @@ Module PDF
                 Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
                 Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
                 Dim page_width_0 As Double = PDFFile.GetPageSize(i).Height
-                Dim page_width_cs As Double = PDFFile.GetPageSizeWithRotation(i).Width
-                Dim page_height_cs As Double = PDFFile.GetPageSizeWithRotation(i).Height
 
                 Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                 Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
-                Dim cropbox_x_right As Single = PDFFile.GetCropBox(i).Right
-                Dim cropbox_y_top As Single = PDFFile.GetCropBox(i).Top
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
-                Dim cropbox_rotation As Single = PDFFile.GetCropBox(i).Rotation
 
                 Dim cropbox_height_real As Single
                 Dim cropbox_width_real As Single
@@ -1138,9 +1111,6 @@ Module PDF
                 Dim recht As New iTextSharp.text.Rectangle(destination_format_width_mm, destination_format_height_mm)
                 doc.SetPageSize(recht)
                 doc.SetMargins(0, 0, 0, 0)
-                Dim page_ratio As Double = destination_format_width_mm / destination_format_height_mm
-
-                Dim source_ratio As Double = cropbox_width / cropbox_height
 
                 Dim faktor As Single = 1
                 Dim portrait_source_format As Boolean = False
@@ -1362,16 +1332,11 @@ Module PDF
                 Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
                 Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
                 Dim page_width_0 As Double = PDFFile.GetPageSize(i).Height
-                Dim page_width_cs As Double = PDFFile.GetPageSizeWithRotation(i).Width
-                Dim page_height_cs As Double = PDFFile.GetPageSizeWithRotation(i).Height
 
                 Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                 Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
-                Dim cropbox_x_right As Single = PDFFile.GetCropBox(i).Right
-                Dim cropbox_y_top As Single = PDFFile.GetCropBox(i).Top
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
-                Dim cropbox_rotation As Single = PDFFile.GetCropBox(i).Rotation
 
                 Dim cropbox_height_real As Single
                 Dim cropbox_width_real As Single
@@ -1403,8 +1368,6 @@ Module PDF
                         destination_format_height_point = cropbox_width
                 End Select
 
-                Dim porträt_destination_format As Boolean = True
-
 
                 ' Same preconditions as in pdf_resize, checked page by page.
                 If page_rotation <> 0 Then
@@ -1429,23 +1392,8 @@ Module PDF
                 Dim recht As New iTextSharp.text.Rectangle(destination_format_width_point, destination_format_height_point)
                 doc.SetPageSize(recht)
                 doc.SetMargins(0, 0, 0, 0)
-                Dim page_ratio As Double = destination_format_width_point / destination_format_height_point
-
-
-                Dim source_ratio As Double = cropbox_width / cropbox_height
 
                 Dim faktor As Single = 1
-                Dim portrait_source_format As Boolean = False
-
-                If cropbox_width > cropbox_height Then
-                    portrait_source_format = True
-                End If
-
-                'No ----> Die Seiten sollen im selben Verhältnis bleiben
-                If portrait_source_format <> porträt_destination_format Then
-                    If Not Allgemein.f.anpassen_nicht.Checked Then
-                    End If
-                End If
 
                 faktor_y = 1
                 faktor_x = 1
@@ -1771,8 +1719,6 @@ Module PDF
             For i As Integer = 1 To pages_no
                 'Seiteninhalt
 
-                Dim s As iTextSharp.text.pdf.PdfObject = PDFFile.GetPdfObject(0)
-                'You Can Get Any Type Of PDF Object With PDFFile.GetPdfObject(int);
                 bContent = PDFFile.GetPageContent(i)
                 'Get Page Content Of iPage
 
@@ -1951,8 +1897,6 @@ Module PDF
     Public Function pdf_seitenvorschau(ByVal xdatei As String, ByVal xseite As Integer) As Boolean
         pdf_seitenvorschau = False
 
-        Dim xpage_width As Double
-        Dim xpage_height As Double
         cl_pdf.status("Seitenvorschau erstellen ...")
         Try
             Dim app As Object, pdPage As Object
@@ -1960,13 +1904,9 @@ Module PDF
             Dim obj As System.Windows.Forms.IDataObject
 
             app = CreateObject("AcroExch.PDDoc")
-            Dim xgeoeffnet As Integer = app.Open(xdatei)
-            Dim number As Integer
-            number = app.GetNumPages
-            Dim page As Integer
-            page = xseite
+            app.Open(xdatei)
             ' AcquirePage counts from 0, while the page selector counts from 1.
-            pdPage = app.AcquirePage(page - 1)
+            pdPage = app.AcquirePage(xseite - 1)
             pSize = pdPage.GetSize
 
             Dim pRect As Object
@@ -1976,8 +1916,6 @@ Module PDF
             pRect.right = pSize.x
             pRect.Top = 0
             pRect.bottom = pSize.y
-            xpage_width = pSize.Y
-            xpage_height = pSize.x
             ' The page passes through the system clipboard at 100 % zoom, so it replaces whatever
             ' the user had copied.
             pdPage.CopyToClipboard(pRect, 0, 0, 100)
