@@ -333,21 +333,21 @@ Module PDF
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
 
-                Dim cropbox_height_real As Single
-                Dim cropbox_width_real As Single
+                Dim cropbox_x_real As Single
+                Dim cropbox_y_real As Single
 
                 'unterschieldlich, da PDF gedreht ist. Nicht immer die selben Werte. Mit dem Drucker getestet.
                 Select Case page_rotation
                     Case 90
-                        cropbox_height_real = cropbox_y * -1
-                        cropbox_width_real = cropbox_x * -1
+                        cropbox_x_real = cropbox_y * -1
+                        cropbox_y_real = cropbox_x * -1
 
                     Case 270
-                        cropbox_height_real = cropbox_x
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = cropbox_x
+                        cropbox_y_real = cropbox_y
                     Case Else
-                        cropbox_height_real = cropbox_x
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = cropbox_x
+                        cropbox_y_real = cropbox_y
                 End Select
 
 
@@ -376,16 +376,16 @@ Module PDF
                         ' -x + Width + Left. Example: crop box Left 20, Bottom 30, 555 x 782 gives
                         ' a 782 x 555 page; corner (20,30) goes to (0,555) and (575,812) to
                         ' (782,0).
-                        cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_height_real + offsetx_cut_left, cropbox_width * faktor_y - cropbox_width_real + offsety_cut_top)
+                        cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_x_real + offsetx_cut_left, cropbox_width * faktor_y - cropbox_y_real + offsety_cut_top)
                     Case 270
                         ' Matrix (0,1,-1,0) turns the other way: x' = -y + Height + Bottom, y' = x
                         ' - Left, which maps the crop box onto 0..Height by 0..Width.
-                        cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_width_real + offsetx_cut_left, -cropbox_height_real + offsety_cut_top)
+                        cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_cut_left, -cropbox_x_real + offsety_cut_top)
                     Case 0
                         ' A plain shift by -Left and -Bottom. Example: crop box Left 20, Bottom
                         ' 30, 555 x 782 becomes a 555 x 782 page with its content moved 20 left
                         ' and 30 down.
-                        cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_height_real + offsetx_cut_left, -cropbox_width_real + offsety_cut_top)
+                        cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_x_real + offsetx_cut_left, -cropbox_y_real + offsety_cut_top)
                     Case Else
                         MsgBox("Ungültige Rotation: " & page_rotation)
                 End Select
@@ -482,22 +482,22 @@ Module PDF
                     Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
                     Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
 
-                    Dim cropbox_height_real As Single
-                    Dim cropbox_width_real As Single
+                    Dim cropbox_x_real As Single
+                    Dim cropbox_y_real As Single
 
 
                     Select Case page_rotation
                         Case 90
-                            cropbox_height_real = cropbox_y * -1
-                            cropbox_width_real = cropbox_x * -1
+                            cropbox_x_real = cropbox_y * -1
+                            cropbox_y_real = cropbox_x * -1
 
                         Case 270
                             ' As in pdf_cut: the content is shifted down by the crop box's Left.
-                            cropbox_height_real = cropbox_x
-                            cropbox_width_real = cropbox_y
+                            cropbox_x_real = cropbox_x
+                            cropbox_y_real = cropbox_y
                         Case Else
-                            cropbox_height_real = cropbox_x
-                            cropbox_width_real = cropbox_y
+                            cropbox_x_real = cropbox_x
+                            cropbox_y_real = cropbox_y
                     End Select
 
                     Dim page_width As Single = cropbox_width + offsetx_mm_merge_links + offsetx_mm_merge_right
@@ -519,11 +519,11 @@ Module PDF
                     Select Case page_rotation
                         Case 90
                             ' Same transforms as in pdf_cut; see the worked examples there.
-                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_height_real + offsetx_mm_merge_links, cropbox_width * faktor_y - cropbox_width_real + offsety_mm_merge_top)
+                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_x_real + offsetx_mm_merge_links, cropbox_width * faktor_y - cropbox_y_real + offsety_mm_merge_top)
                         Case 270
-                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_width_real + offsetx_mm_merge_links, -cropbox_height_real + offsety_mm_merge_top)
+                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_merge_links, -cropbox_x_real + offsety_mm_merge_top)
                         Case 0
-                            cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_height_real + offsetx_mm_merge_links, -cropbox_width_real + offsety_mm_merge_top)
+                            cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_x_real + offsetx_mm_merge_links, -cropbox_y_real + offsety_mm_merge_top)
                         Case Else
                             MsgBox("Ungültige Rotation: " & page_rotation)
                     End Select
@@ -743,21 +743,21 @@ Module PDF
                     Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
                     Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
 
-                    Dim cropbox_height_real As Single
-                    Dim cropbox_width_real As Single
+                    Dim cropbox_x_real As Single
+                    Dim cropbox_y_real As Single
 
 
                     Select Case page_rotation
                         Case 90
-                            cropbox_height_real = cropbox_y * -1
-                            cropbox_width_real = cropbox_x * -1
+                            cropbox_x_real = cropbox_y * -1
+                            cropbox_y_real = cropbox_x * -1
 
                         Case 270
-                            cropbox_height_real = cropbox_x
-                            cropbox_width_real = cropbox_y
+                            cropbox_x_real = cropbox_x
+                            cropbox_y_real = cropbox_y
                         Case Else
-                            cropbox_height_real = cropbox_x
-                            cropbox_width_real = cropbox_y
+                            cropbox_x_real = cropbox_x
+                            cropbox_y_real = cropbox_y
                     End Select
 
                     Dim page_width As Single = cropbox_width + offsetx_cut_left + offsetx_cut_right
@@ -778,11 +778,11 @@ Module PDF
                     page = writer.GetImportedPage(PDFFile, i)
                     Select Case page_rotation
                         Case 90
-                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_height_real + offsetx_cut_left, cropbox_width * faktor_y - cropbox_width_real + offsety_cut_top)
+                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_x_real + offsetx_cut_left, cropbox_width * faktor_y - cropbox_y_real + offsety_cut_top)
                         Case 270
-                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_width_real + offsetx_cut_left, -cropbox_height_real + offsety_cut_top)
+                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_cut_left, -cropbox_x_real + offsety_cut_top)
                         Case 0
-                            cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_height_real + offsetx_cut_left, -cropbox_width_real + offsety_cut_top)
+                            cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_x_real + offsetx_cut_left, -cropbox_y_real + offsety_cut_top)
                         Case Else
                             MsgBox("Ungültige Rotation: " & page_rotation)
                     End Select
@@ -812,9 +812,6 @@ Module PDF
         Dim page As iTextSharp.text.pdf.PdfImportedPage = Nothing
         Dim cb As iTextSharp.text.pdf.PdfContentByte = Nothing
         Dim xausgabe As System.IO.FileStream = Nothing
-        Dim destination_format_width_mm As Single
-        Dim destination_format_height_mm As Single
-
         Dim destination_format_width_point As Single
         Dim destination_format_height_point As Single
 
@@ -939,98 +936,95 @@ Module PDF
 
 
                 Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
-                Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
-                Dim page_width_0 As Double = PDFFile.GetPageSize(i).Height
+                Dim page_width_0 As Double = PDFFile.GetPageSize(i).Width
+                Dim page_height_0 As Double = PDFFile.GetPageSize(i).Height
 
                 Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                 Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
 
-                Dim cropbox_height_real As Single
-                Dim cropbox_width_real As Single
+                Dim cropbox_x_real As Single
+                Dim cropbox_y_real As Single
 
 
                 Select Case page_rotation
                     Case 90
-                        cropbox_height_real = cropbox_y * -1
-                        cropbox_width_real = cropbox_x * -1
+                        cropbox_x_real = cropbox_y * -1
+                        cropbox_y_real = cropbox_x * -1
 
                     Case 270
-                        cropbox_height_real = CSng(page_height_0 - cropbox_width - cropbox_x)
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = CSng(page_width_0 - cropbox_width - cropbox_x)
+                        cropbox_y_real = cropbox_y
                     Case Else
-                        cropbox_height_real = cropbox_x
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = cropbox_x
+                        cropbox_y_real = cropbox_y
                 End Select
 
                 '==> Formulareinstellung
-                Dim porträt_destination_format As Boolean = True
-                ' porträt_destination_format is False for "hoch", and portrait_source_format below
-                ' is True for a page wider than tall. Both flags are therefore True for landscape
-                ' shapes, and comparing them detects an orientation change.
-                If Allgemein.f.ReSize_hoch.Checked = True Then porträt_destination_format = False
+                Dim quer_destination_format As Boolean = True
+                If Allgemein.f.ReSize_hoch.Checked = True Then quer_destination_format = False
 
                 ' These sizes are PDF points (1/72 inch), 595 x 842 being A4. The custom and
                 ' percent branches also store points in the same variables, so every branch leaves
                 ' points here.
                 If Allgemein.f.ReSize_A5.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 420
-                        destination_format_height_mm = 595
+                        destination_format_width_point = 420
+                        destination_format_height_point = 595
                     Else
-                        destination_format_width_mm = 595
-                        destination_format_height_mm = 420
+                        destination_format_width_point = 595
+                        destination_format_height_point = 420
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A4.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 595
-                        destination_format_height_mm = 842
+                        destination_format_width_point = 595
+                        destination_format_height_point = 842
                     Else
-                        destination_format_width_mm = 842
-                        destination_format_height_mm = 595
+                        destination_format_width_point = 842
+                        destination_format_height_point = 595
                     End If
                 End If
 
                 If Allgemein.f.Resize_A3.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 842
-                        destination_format_height_mm = 1191
+                        destination_format_width_point = 842
+                        destination_format_height_point = 1191
                     Else
-                        destination_format_width_mm = 1191
-                        destination_format_height_mm = 842
+                        destination_format_width_point = 1191
+                        destination_format_height_point = 842
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A2.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 1191
-                        destination_format_height_mm = 1684
+                        destination_format_width_point = 1191
+                        destination_format_height_point = 1684
                     Else
-                        destination_format_width_mm = 1684
-                        destination_format_height_mm = 1191
+                        destination_format_width_point = 1684
+                        destination_format_height_point = 1191
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A1.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 1684
-                        destination_format_height_mm = 2384
+                        destination_format_width_point = 1684
+                        destination_format_height_point = 2384
                     Else
-                        destination_format_width_mm = 2384
-                        destination_format_height_mm = 1684
+                        destination_format_width_point = 2384
+                        destination_format_height_point = 1684
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A0.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_mm = 2384
-                        destination_format_height_mm = 3370
+                        destination_format_width_point = 2384
+                        destination_format_height_point = 3370
                     Else
-                        destination_format_width_mm = 3370
-                        destination_format_height_mm = 2384
+                        destination_format_width_point = 3370
+                        destination_format_height_point = 2384
                     End If
                 End If
 
@@ -1040,13 +1034,13 @@ Module PDF
                         Exit Sub
                     End If
                     Try
-                        destination_format_width_mm = CDbl(Allgemein.f.resize_Format_x.Text)
+                        destination_format_width_point = CDbl(Allgemein.f.resize_Format_x.Text)
                     Catch ex As Exception
                         cl_pdf.status("Ungültiger x-Wert (eigenes Format)", True)
                         Exit Sub
                     End Try
 
-                    If destination_format_width_mm = 0 Then
+                    If destination_format_width_point = 0 Then
                         cl_pdf.status("Ungültiger x-Wert (eigenes Format)", True)
                         Exit Sub
                     End If
@@ -1056,27 +1050,25 @@ Module PDF
                         Exit Sub
                     End If
                     Try
-                        destination_format_height_mm = CDbl(Allgemein.f.resize_Format_y.Text)
+                        destination_format_height_point = CDbl(Allgemein.f.resize_Format_y.Text)
                     Catch ex As Exception
                         cl_pdf.status("Ungültiger y-Wert (eigenes Format)", True)
                         Exit Sub
                     End Try
 
-                    If destination_format_height_mm = 0 Then
+                    If destination_format_height_point = 0 Then
                         cl_pdf.status("Ungültiger y-Wert (eigenes Format)", True)
                         Exit Sub
                     End If
                     ' pdf_mm_to_dot multiplies by 2.8346 points per mm. Example: 210 x 297 mm
                     ' gives about 595.3 x 841.9 pt.
-                    destination_format_height_mm = CSng(pdf_mm_to_dot(destination_format_height_mm))
-                    destination_format_width_mm = CSng(pdf_mm_to_dot(destination_format_width_mm))
+                    destination_format_height_point = CSng(pdf_mm_to_dot(destination_format_height_point))
+                    destination_format_width_point = CSng(pdf_mm_to_dot(destination_format_width_point))
                 End If
 
                 If Allgemein.f.resize_prozent.Checked = True Then
                     Try
                         ' Example: 50 % of a 595 x 842 crop box gives a 297.5 x 421 page.
-                        destination_format_width_mm = cropbox_width * (CDbl(Allgemein.f.resize_prozent_value.Text) / 100)
-                        destination_format_height_mm = cropbox_height * (Allgemein.f.resize_prozent_value.Text / 100)
                         destination_format_width_point = cropbox_width * (CDbl(Allgemein.f.resize_prozent_value.Text) / 100)
                         destination_format_height_point = cropbox_height * (Allgemein.f.resize_prozent_value.Text / 100)
                     Catch ex As Exception
@@ -1093,9 +1085,7 @@ Module PDF
                 End If
 
 
-                ' page_height_0 holds the page width and page_width_0 the height, so this compares
-                ' width with width and height with height.
-                If cropbox_width <> page_height_0 Or cropbox_height <> page_width_0 Then
+                If cropbox_width <> page_width_0 Or cropbox_height <> page_height_0 Then
                     cl_pdf.status("PDF ist beschnitten  (Cropbox, Seite " & i & ").", True)
                     Exit Sub
                 End If
@@ -1108,45 +1098,45 @@ Module PDF
                 End If
 
 
-                Dim recht As New iTextSharp.text.Rectangle(destination_format_width_mm, destination_format_height_mm)
+                Dim recht As New iTextSharp.text.Rectangle(destination_format_width_point, destination_format_height_point)
                 doc.SetPageSize(recht)
                 doc.SetMargins(0, 0, 0, 0)
 
                 Dim faktor As Single = 1
-                Dim portrait_source_format As Boolean = False
+                Dim quer_source_format As Boolean = False
 
                 ' True here means wider than tall.
                 If cropbox_width > cropbox_height Then
-                    portrait_source_format = True
+                    quer_source_format = True
                 End If
                 'No ----> Die Seiten sollen im selben Verhältnis bleiben
                 Dim page_width As Single = cropbox_width
                 Dim page_height As Single = cropbox_height
                 ' When the orientations differ and fitting is allowed, width and height are
                 ' swapped, so the fit is computed for the page turned a quarter.
-                If portrait_source_format <> porträt_destination_format Then
+                If quer_source_format <> quer_destination_format Then
                     If Not Allgemein.f.anpassen_nicht.Checked Then
                         page_width = cropbox_height
                         page_height = cropbox_width
                     End If
                 End If
-                Dim page_width_default As Double = destination_format_width_mm
-                Dim page_height_default As Double = destination_format_height_mm
+                Dim page_width_default As Double = destination_format_width_point
+                Dim page_height_default As Double = destination_format_height_point
 
                 ' The border must fit twice into both target sides; the usable area shrinks by
                 ' twice the border in each direction.
                 If offsetx_mm_border_left > 0 Then
-                    If destination_format_width_mm < 2 * offsetx_mm_border_left Then
+                    If destination_format_width_point < 2 * offsetx_mm_border_left Then
                         cl_pdf.status("Ungültiger Rand (größer als Breite)", True)
                         Exit Sub
                     End If
 
-                    If destination_format_height_mm < 2 * offsetx_mm_border_left Then
+                    If destination_format_height_point < 2 * offsetx_mm_border_left Then
                         cl_pdf.status("Ungültiger Rand (größer als Höhe)", True)
                         Exit Sub
                     End If
-                    page_height_default = destination_format_height_mm - (2 * offsetx_mm_border_left)
-                    page_width_default = destination_format_width_mm - (2 * offsetx_mm_border_left)
+                    page_height_default = destination_format_height_point - (2 * offsetx_mm_border_left)
+                    page_width_default = destination_format_width_point - (2 * offsetx_mm_border_left)
                 End If
 
 
@@ -1212,27 +1202,27 @@ Module PDF
 
                 ' The crop offsets are scaled with the content so the shift matches the scaled
                 ' page.
-                cropbox_height_real = -cropbox_height_real * faktor
-                cropbox_width_real = -cropbox_width_real * faktor
+                cropbox_x_real = -cropbox_x_real * faktor
+                cropbox_y_real = -cropbox_y_real * faktor
 
                 If Allgemein.f.anpassen_nicht.Checked = True Then
                     ' Without fitting, the page is only scaled and shifted by the border, never
                     ' turned.
-                    cb.AddTemplate(page, CSng(faktor_y), 0, 0, CSng(faktor_x), -cropbox_height_real + offsetx_mm_border_left, -cropbox_width_real + offsety_mm_border_top)
+                    cb.AddTemplate(page, CSng(faktor_y), 0, 0, CSng(faktor_x), -cropbox_x_real + offsetx_mm_border_left, -cropbox_y_real + offsety_mm_border_top)
                 Else
                     'Porträt zu Porträt
                     'Bedingnung ergiet, dass Porträt-Format beim Seitenformat und Source gleich ist
-                    If portrait_source_format = porträt_destination_format Then
-                        cb.AddTemplate(page, CSng(faktor_y), 0, 0, CSng(faktor_x), -cropbox_height_real + offsetx_mm_border_left, -cropbox_width_real + offsety_mm_border_top)
+                    If quer_source_format = quer_destination_format Then
+                        cb.AddTemplate(page, CSng(faktor_y), 0, 0, CSng(faktor_x), -cropbox_x_real + offsetx_mm_border_left, -cropbox_y_real + offsety_mm_border_top)
                     Else
                         ' Querverhältnis
                         If Allgemein.f.anpassen_UZS.Checked = True Then
                             ' Clockwise quarter turn, the same matrix as for rotation 90 in
                             ' pdf_cut, with the scale factor on both axes.
-                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_height_real + offsetx_mm_border_left, cropbox_width * faktor_y - cropbox_width_real + offsety_mm_border_top)
+                            cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_x_real + offsetx_mm_border_left, cropbox_width * faktor_y - cropbox_y_real + offsety_mm_border_top)
                         ElseIf Allgemein.f.anpassen_gegen_UZS.Checked = True Then
                             ' Counter-clockwise quarter turn, with the scale factor on both axes.
-                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_width_real + offsetx_mm_border_left, -cropbox_height_real + offsety_mm_border_top)
+                            cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_border_left, -cropbox_x_real + offsety_mm_border_top)
                         End If
                     End If
                 End If
@@ -1330,29 +1320,29 @@ Module PDF
 
 
                 Dim page_rotation As Integer = PDFFile.GetPageRotation(i)
-                Dim page_height_0 As Double = PDFFile.GetPageSize(i).Width
-                Dim page_width_0 As Double = PDFFile.GetPageSize(i).Height
+                Dim page_width_0 As Double = PDFFile.GetPageSize(i).Width
+                Dim page_height_0 As Double = PDFFile.GetPageSize(i).Height
 
                 Dim cropbox_width As Single = PDFFile.GetCropBox(i).Width
                 Dim cropbox_height As Single = PDFFile.GetCropBox(i).Height
                 Dim cropbox_x As Single = PDFFile.GetCropBox(i).Left
                 Dim cropbox_y As Single = PDFFile.GetCropBox(i).Bottom
 
-                Dim cropbox_height_real As Single
-                Dim cropbox_width_real As Single
+                Dim cropbox_x_real As Single
+                Dim cropbox_y_real As Single
 
 
                 Select Case page_rotation
                     Case 90
-                        cropbox_height_real = cropbox_y * -1
-                        cropbox_width_real = cropbox_x * -1
+                        cropbox_x_real = cropbox_y * -1
+                        cropbox_y_real = cropbox_x * -1
 
                     Case 270
-                        cropbox_height_real = CSng(page_height_0 - cropbox_width - cropbox_x)
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = CSng(page_width_0 - cropbox_width - cropbox_x)
+                        cropbox_y_real = cropbox_y
                     Case Else
-                        cropbox_height_real = cropbox_x
-                        cropbox_width_real = cropbox_y
+                        cropbox_x_real = cropbox_x
+                        cropbox_y_real = cropbox_y
                 End Select
 
                 Dim destination_format_width_point As Single
@@ -1376,7 +1366,7 @@ Module PDF
                 End If
 
 
-                If cropbox_width <> page_height_0 Or cropbox_height <> page_width_0 Then
+                If cropbox_width <> page_width_0 Or cropbox_height <> page_height_0 Then
                     cl_pdf.status("PDF ist beschnitten  (Cropbox, Seite " & i & ").", True)
                     Exit Sub
                 End If
@@ -1401,21 +1391,21 @@ Module PDF
                 page = writer.GetImportedPage(PDFFile, i)
 
 
-                cropbox_height_real = -cropbox_height_real * faktor
-                cropbox_width_real = -cropbox_width_real * faktor
+                cropbox_x_real = -cropbox_x_real * faktor
+                cropbox_y_real = -cropbox_y_real * faktor
 
                 Select Case dtv_pdf_rotate(0).Item("drehen")
                     Case 0
-                        cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_height_real + offsetx_mm_rotate_left, -cropbox_width_real + offsety_mm_rotate_top)
+                        cb.AddTemplate(page, faktor_y, 0, 0, faktor_x, -cropbox_x_real + offsetx_mm_rotate_left, -cropbox_y_real + offsety_mm_rotate_top)
                     Case 90
-                        cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_height_real + offsetx_mm_rotate_left, cropbox_width * faktor_y - cropbox_width_real + offsety_mm_rotate_top)
+                        cb.AddTemplate(page, 0, faktor_y * -1, faktor_x, 0, cropbox_x_real + offsetx_mm_rotate_left, cropbox_width * faktor_y - cropbox_y_real + offsety_mm_rotate_top)
 
                     Case 180
                         ' 180 mirrors both axes and shifts the content back into the page by its
                         ' width and height.
-                        cb.AddTemplate(page, faktor_y * -1, 0, 0, faktor_x * -1, (cropbox_width * faktor_y + cropbox_width_real + offsety_mm_rotate_top) * 1, (cropbox_height * faktor_x + cropbox_width_real + offsetx_mm_rotate_left) * 1)
+                        cb.AddTemplate(page, faktor_y * -1, 0, 0, faktor_x * -1, (cropbox_width * faktor_y + cropbox_y_real + offsety_mm_rotate_top) * 1, (cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_rotate_left) * 1)
                     Case 270
-                        cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_width_real + offsetx_mm_rotate_left, -cropbox_height_real + offsety_mm_rotate_top)
+                        cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_rotate_left, -cropbox_x_real + offsety_mm_rotate_top)
                 End Select
             Next
             doc.Close()
@@ -1772,12 +1762,10 @@ Module PDF
             Dim page_left, page_right, page_top, page_bottom As Single
             Dim cropbox_left, cropbox_right, cropbox_top, cropbox_bottom, cropbox_rot As Single
 
-            ' page_height receives the width and page_width the height. The text box assignments
-            ' below swap them back, so each box shows its own dimension.
-            page_height = PDFFile.GetPageSize(xseite).Width
-            page_width = PDFFile.GetPageSize(xseite).Height
-            page_height_rotation = PDFFile.GetPageSizeWithRotation(xseite).Width
-            page_width_rotation = PDFFile.GetPageSizeWithRotation(xseite).Height
+            page_width = PDFFile.GetPageSize(xseite).Width
+            page_height = PDFFile.GetPageSize(xseite).Height
+            page_width_rotation = PDFFile.GetPageSizeWithRotation(xseite).Width
+            page_height_rotation = PDFFile.GetPageSizeWithRotation(xseite).Height
 
             page_left = PDFFile.GetPageSize(xseite).Left
             page_right = PDFFile.GetPageSize(xseite).Right
@@ -1796,16 +1784,16 @@ Module PDF
             With Allgemein.f
                 ' Example: a 595 x 842 pt page shows "209.91 x 297.04 mm", with the current
                 ' culture's decimal separator.
-                .format.Text = Format(page_height / 2.8346, "0.00") & " x " & Format(page_width / 2.8346, "0.00") & " mm"
-                .page_height.Text = page_width
-                .page_width.Text = page_height
-                .page_height_mm.Text = cl_info.dot_to_mm(page_width, 2) & " mm"
-                .page_width_mm.Text = cl_info.dot_to_mm(page_height, 2) & " mm"
+                .format.Text = Format(page_width / 2.8346, "0.00") & " x " & Format(page_height / 2.8346, "0.00") & " mm"
+                .page_height.Text = page_height
+                .page_width.Text = page_width
+                .page_height_mm.Text = cl_info.dot_to_mm(page_height, 2) & " mm"
+                .page_width_mm.Text = cl_info.dot_to_mm(page_width, 2) & " mm"
 
-                .page_height_rotation.Text = page_width_rotation
-                .page_width_rotation.Text = page_height_rotation
-                .page_height_Rotation_mm.Text = cl_info.dot_to_mm(page_width_rotation, 2) & " mm"
-                .page_width_Rotation_mm.Text = cl_info.dot_to_mm(page_height_rotation, 2) & " mm"
+                .page_height_rotation.Text = page_height_rotation
+                .page_width_rotation.Text = page_width_rotation
+                .page_height_Rotation_mm.Text = cl_info.dot_to_mm(page_height_rotation, 2) & " mm"
+                .page_width_Rotation_mm.Text = cl_info.dot_to_mm(page_width_rotation, 2) & " mm"
 
                 .page_left.Text = page_left
                 .page_right.Text = page_right
@@ -1821,7 +1809,7 @@ Module PDF
 
                 ' Crop data is shown only when the crop box differs from the page size; otherwise
                 ' the crop fields stay empty after pdf_seite_rücksetzen.
-                If cropbox_width = page_height And cropbox_height = page_width Then
+                If cropbox_width = page_width And cropbox_height = page_height Then
                     .format_crop.Text = ""
                     .format_crop.Enabled = False
                 Else
@@ -1848,29 +1836,29 @@ Module PDF
                         Case 0
 
                             ' Margins are measured from the page edges. Top is page height minus
-                            ' crop height minus crop bottom; page_width holds the height here.
+                            ' crop height minus crop bottom.
                             ' Example: page 842 high, crop bottom 30, crop height 782 gives a 30
                             ' pt top margin, shown in mm.
-                            .crop_oben_mm.Text = cl_info.dot_to_mm(page_width - cropbox_height - cropbox_bottom, 3) & " mm"
+                            .crop_oben_mm.Text = cl_info.dot_to_mm(page_height - cropbox_height - cropbox_bottom, 3) & " mm"
                             .crop_unten_mm.Text = cl_info.dot_to_mm(cropbox_bottom, 3) & " mm"
                             .crop_links_mm.Text = cl_info.dot_to_mm(cropbox_left, 3) & " mm"
-                            .crop_rechts_mm.Text = cl_info.dot_to_mm(page_height - cropbox_width - cropbox_left, 3) & " mm"
+                            .crop_rechts_mm.Text = cl_info.dot_to_mm(page_width - cropbox_width - cropbox_left, 3) & " mm"
                         Case 90
 
                             ' For 90 the page is shown turned, so the file's left margin appears
                             ' on top and its bottom margin on the left.
                             .crop_oben_mm.Text = cl_info.dot_to_mm(cropbox_left, 3) & " mm"
-                            .crop_unten_mm.Text = cl_info.dot_to_mm(page_height - cropbox_width - cropbox_left, 3) & " mm"
+                            .crop_unten_mm.Text = cl_info.dot_to_mm(page_width - cropbox_width - cropbox_left, 3) & " mm"
                             .crop_links_mm.Text = cl_info.dot_to_mm(cropbox_bottom, 3) & " mm"
-                            .crop_rechts_mm.Text = cl_info.dot_to_mm(page_width - cropbox_height - cropbox_bottom, 3) & " mm"
+                            .crop_rechts_mm.Text = cl_info.dot_to_mm(page_height - cropbox_height - cropbox_bottom, 3) & " mm"
                         Case 270
 
                             ' For 270 the turn goes the other way: the file's right margin appears
                             ' on top, its left margin at the bottom and its top margin on the
                             ' left.
-                            .crop_oben_mm.Text = cl_info.dot_to_mm(page_height - cropbox_width - cropbox_left, 3) & " mm"
+                            .crop_oben_mm.Text = cl_info.dot_to_mm(page_width - cropbox_width - cropbox_left, 3) & " mm"
                             .crop_unten_mm.Text = cl_info.dot_to_mm(cropbox_left, 3) & " mm"
-                            .crop_links_mm.Text = cl_info.dot_to_mm(page_width - cropbox_height - cropbox_bottom, 3) & " mm"
+                            .crop_links_mm.Text = cl_info.dot_to_mm(page_height - cropbox_height - cropbox_bottom, 3) & " mm"
                             .crop_rechts_mm.Text = cl_info.dot_to_mm(cropbox_bottom, 3) & " mm"
 
                         Case Else
