@@ -970,61 +970,61 @@ Module PDF
                 ' points here.
                 If Allgemein.f.ReSize_A5.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 420
-                        destination_format_height_point = 595
+                        destination_format_width_point = iTextSharp.text.PageSize.A5.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A5.Height
                     Else
-                        destination_format_width_point = 595
-                        destination_format_height_point = 420
+                        destination_format_width_point = iTextSharp.text.PageSize.A5.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A5.Width
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A4.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 595
-                        destination_format_height_point = 842
+                        destination_format_width_point = iTextSharp.text.PageSize.A4.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A4.Height
                     Else
-                        destination_format_width_point = 842
-                        destination_format_height_point = 595
+                        destination_format_width_point = iTextSharp.text.PageSize.A4.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A4.Width
                     End If
                 End If
 
                 If Allgemein.f.Resize_A3.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 842
-                        destination_format_height_point = 1191
+                        destination_format_width_point = iTextSharp.text.PageSize.A3.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A3.Height
                     Else
-                        destination_format_width_point = 1191
-                        destination_format_height_point = 842
+                        destination_format_width_point = iTextSharp.text.PageSize.A3.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A3.Width
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A2.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 1191
-                        destination_format_height_point = 1684
+                        destination_format_width_point = iTextSharp.text.PageSize.A2.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A2.Height
                     Else
-                        destination_format_width_point = 1684
-                        destination_format_height_point = 1191
+                        destination_format_width_point = iTextSharp.text.PageSize.A2.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A2.Width
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A1.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 1684
-                        destination_format_height_point = 2384
+                        destination_format_width_point = iTextSharp.text.PageSize.A1.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A1.Height
                     Else
-                        destination_format_width_point = 2384
-                        destination_format_height_point = 1684
+                        destination_format_width_point = iTextSharp.text.PageSize.A1.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A1.Width
                     End If
                 End If
 
                 If Allgemein.f.ReSize_A0.Checked = True Then
                     If Allgemein.f.ReSize_hoch.Checked = True Then
-                        destination_format_width_point = 2384
-                        destination_format_height_point = 3370
+                        destination_format_width_point = iTextSharp.text.PageSize.A0.Width
+                        destination_format_height_point = iTextSharp.text.PageSize.A0.Height
                     Else
-                        destination_format_width_point = 3370
-                        destination_format_height_point = 2384
+                        destination_format_width_point = iTextSharp.text.PageSize.A0.Height
+                        destination_format_height_point = iTextSharp.text.PageSize.A0.Width
                     End If
                 End If
 
