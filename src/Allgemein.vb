@@ -208,13 +208,13 @@ Module Allgemein
                 ' must sit in the same argument, with or without "=": "-s=C:\a.pdf" and
                 ' "-sC:\a.pdf" both give "C:\a.pdf". A later switch of the same kind overrides an
                 ' earlier one.
-                Select Case LCase(Left(My.Application.CommandLineArgs(q).ToString, 2))
+                Select Case LCase(Left(My.Application.CommandLineArgs(q), 2))
                     Case "-s"
-                        xparam = Trim(Mid(My.Application.CommandLineArgs(q).ToString, 3))
+                        xparam = Trim(Mid(My.Application.CommandLineArgs(q), 3))
                         If Left(xparam, 1) = "=" Then xparam = Mid(xparam, 2)
                         f.datei.Text = xparam
                     Case "-d"
-                        xparam = Trim(Mid(My.Application.CommandLineArgs(q).ToString, 3))
+                        xparam = Trim(Mid(My.Application.CommandLineArgs(q), 3))
                         If Left(xparam, 1) = "=" Then xparam = Mid(xparam, 2)
                         vdatei_ausgabe = xparam
                         ' Any -d switch turns on batch mode, even without -c or -m.
@@ -230,7 +230,7 @@ Module Allgemein
                         ' Only a lone argument that is not a switch is taken as the source file.
                         ' With more arguments, such text is ignored.
                         If My.Application.CommandLineArgs.Count = 1 Then
-                            f.datei.Text = Trim(My.Application.CommandLineArgs(q).ToString)
+                            f.datei.Text = Trim(My.Application.CommandLineArgs(q))
                         End If
                 End Select
             Next
@@ -238,7 +238,6 @@ Module Allgemein
 
         dt_pdf_merge.TableName = "PDF_merge"
         Dim newColumn As DataColumn
-        newColumn = New DataColumn
         newColumn = New DataColumn
         newColumn.ColumnName = "ID"
         newColumn.DataType = System.Type.GetType("System.Int32")

@@ -70,7 +70,7 @@ Public Class Class_h_form_controls
             ' DataRow lookup by name falls back to a case-insensitive match, so "id" and "monat"
             ' reach the columns "ID" and "Monat".
             row.Item("id") = i% + 1
-            row.Item("monat") = monat(i% + 0)
+            row.Item("monat") = monat(i%)
             result.Rows.Add(row)
         Next
 
@@ -162,7 +162,6 @@ Public Class Class_h_form_controls
         Try
 
             Dim graphics As Graphics = e.Graphics
-            If xwidth = 1 Then xwidth = 1
             Dim p As Pen = New Pen(xcolor, xwidth)                                          ' 2014-06-17
             Dim t As TextBox = xtextbox
 

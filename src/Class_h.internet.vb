@@ -18,7 +18,7 @@ Public Class Class_h_internet
         ' wandelt in html format um
         ' *******************************************************************************
 
-        Dim result As String = Convert.ToString(xtext).Replace(Environment.NewLine, "<br />")
+        Dim result As String = xtext.Replace(Environment.NewLine, "<br />")
 
         Return result
 

@@ -39,9 +39,9 @@ Module PDF
             .seiten.Text = pages_no
             ' Minimum and Maximum are set before Value because a NumericUpDown throws when Value
             ' lies outside its range; the reset leaves all three at 0.
-            .seite.Minimum = CDec(1)
-            .seite.Maximum = CDec(pages_no)
-            .seite.Value = CDec(1)
+            .seite.Minimum = 1
+            .seite.Maximum = pages_no
+            .seite.Value = 1
 
             .Ckb_encrypted.Checked = PDFFile.IsEncrypted()
             .chk_FullPermissions.Checked = PDFFile.IsOpenedWithFullPermissions
@@ -549,10 +549,10 @@ Module PDF
         Try
             Dim y, x, resolution_y, resolution_x As Single
             Dim image01 As Image = Image.FromFile(xdatei)
-            y = CSng(image01.Height) 'Höhe in Pixel
-            x = CSng(image01.Width)   'Breite in Pixel
-            resolution_x = CSng(If(image01.HorizontalResolution = 0, 96, image01.HorizontalResolution))  'Horziontale Auflöung Ausdehnung in DPI
-            resolution_y = CSng(If(image01.VerticalResolution = 0, 96, image01.VerticalResolution))    'Vertikale Auflösung Ausdehnung in DPI
+            y = image01.Height 'Höhe in Pixel
+            x = image01.Width   'Breite in Pixel
+            resolution_x = If(image01.HorizontalResolution = 0, 96, image01.HorizontalResolution)  'Horziontale Auflöung Ausdehnung in DPI
+            resolution_y = If(image01.VerticalResolution = 0, 96, image01.VerticalResolution)    'Vertikale Auflösung Ausdehnung in DPI
             image01.Dispose()
 
             'Ausdehnung in Punkt bei 72 DPI
@@ -1403,7 +1403,7 @@ Module PDF
                     Case 180
                         ' 180 mirrors both axes and shifts the content back into the page by its
                         ' width and height.
-                        cb.AddTemplate(page, faktor_y * -1, 0, 0, faktor_x * -1, (cropbox_width * faktor_y + cropbox_y_real + offsety_mm_rotate_top) * 1, (cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_rotate_left) * 1)
+                        cb.AddTemplate(page, faktor_y * -1, 0, 0, faktor_x * -1, cropbox_width * faktor_y + cropbox_y_real + offsety_mm_rotate_top, cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_rotate_left)
                     Case 270
                         cb.AddTemplate(page, 0, faktor_y, faktor_x * -1, 0, cropbox_height * faktor_x + cropbox_y_real + offsetx_mm_rotate_left, -cropbox_x_real + offsety_mm_rotate_top)
                 End Select
@@ -1424,13 +1424,13 @@ Module PDF
     ''' 2.8346 points per millimetre (72 / 25.4). Example: 595 pt / 2.8346 ≈ 209.9 mm.
     ''' </summary>
     Public Function pdf_dot_to_mm(ByVal xdots As Double) As Double
-        pdf_dot_to_mm = CDbl(xdots / 2.8346)
+        pdf_dot_to_mm = xdots / 2.8346
     End Function
     ''' <summary>
     ''' Example: 210 mm × 2.8346 ≈ 595.3 pt.
     ''' </summary>
     Public Function pdf_mm_to_dot(ByVal xmm As Double) As Double
-        pdf_mm_to_dot = CDbl(xmm * 2.8346)
+        pdf_mm_to_dot = xmm * 2.8346
     End Function
     ''' <summary>
     ''' Clears the file-level fields before a new file is read. The page selector goes to 0, which
@@ -1443,9 +1443,9 @@ Module PDF
             .format_unterschiedlich.Checked = False
             .format_crop.Text = ""
             .seiten.Text = ""
-            .seite.Minimum = CDec(0)
-            .seite.Maximum = CDec(0)
-            .seite.Value = CDec(0)
+            .seite.Minimum = 0
+            .seite.Maximum = 0
+            .seite.Value = 0
             .Ckb_encrypted.Checked = False
             .chk_FullPermissions.Checked = False
 
