@@ -1784,7 +1784,7 @@ Module PDF
             With Allgemein.f
                 ' Example: a 595 x 842 pt page shows "209.91 x 297.04 mm", with the current
                 ' culture's decimal separator.
-                .format.Text = Format(page_width / 2.8346, "0.00") & " x " & Format(page_height / 2.8346, "0.00") & " mm"
+                .format.Text = Format(pdf_dot_to_mm(page_width), "0.00") & " x " & Format(pdf_dot_to_mm(page_height), "0.00") & " mm"
                 .page_height.Text = page_height
                 .page_width.Text = page_width
                 .page_height_mm.Text = cl_info.dot_to_mm(page_height, 2) & " mm"
@@ -1813,7 +1813,7 @@ Module PDF
                     .format_crop.Text = ""
                     .format_crop.Enabled = False
                 Else
-                    .format_crop.Text = Format(cropbox_width / 2.8346, "0.00") & " x " & Format(cropbox_height / 2.8346, "0.00") & " mm "
+                    .format_crop.Text = Format(pdf_dot_to_mm(cropbox_width), "0.00") & " x " & Format(pdf_dot_to_mm(cropbox_height), "0.00") & " mm "
                     .format_crop.Enabled = True
 
                     .crop_rotation.Text = cropbox_rot
