@@ -103,19 +103,19 @@ Public Class Class_h_internet
 
             If xhtml Then
 
-                Dim plainView = AlternateView.CreateAlternateViewFromString(xbody_html, Nothing, "text/html")
+                Dim htmlView = AlternateView.CreateAlternateViewFromString(xbody_html, Nothing, "text/html")
 
                 ' http://www.codeproject.com/KB/aspnet/embeddedimageinhtmlemail.aspx
                 ' http://www.4guysfromrolla.com/articles/042702-1.aspx
 
                 If xbody_text <> "" Then
 
-                    Dim plainView2 = AlternateView.CreateAlternateViewFromString(xbody_text, Nothing, "text/plain")
-                    message.AlternateViews.Add(plainView2)
+                    Dim plainView = AlternateView.CreateAlternateViewFromString(xbody_text, Nothing, "text/plain")
+                    message.AlternateViews.Add(plainView)
 
                 End If
                 ' Mail clients prefer the last alternative, so the HTML view follows the plain text.
-                message.AlternateViews.Add(plainView)
+                message.AlternateViews.Add(htmlView)
 
                 If xembedded_image <> "" Then
 
@@ -123,7 +123,7 @@ Public Class Class_h_internet
                     imageResource.ContentId = xembedded_image_id
                     ' The image belongs to the HTML view; the HTML must reference it as "cid:"
                     ' followed by xembedded_image_id.
-                    plainView.LinkedResources.Add(imageResource)
+                    htmlView.LinkedResources.Add(imageResource)
 
                 End If
 

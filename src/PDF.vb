@@ -581,11 +581,11 @@ Module PDF
 
             ' iTextSharp reads the file a second time here; the GDI+ image above only supplied
             ' size and resolution.
-            Dim png As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(xdatei)
+            Dim xbild As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(xdatei)
             ' With zero margins and a page of exactly x by y, fitting to x by y makes the image
             ' fill the page.
-            png.ScaleToFit(x, y)
-            doc.Add(png)
+            xbild.ScaleToFit(x, y)
+            doc.Add(xbild)
 
             doc.Close()
             Allgemein.f.datei.Text = pdf
@@ -626,7 +626,7 @@ Module PDF
                 pages = Left(pages, Len(pages) - 1)
             End If
 
-            Dim temparray() As String = Split(pages, ";")
+            Dim seiten_angaben() As String = Split(pages, ";")
             ' Every page number is stored between two ";" so the lookup below can search for ";n;"
             ' without 1 matching 11 or 21. Example: "2;10-12" becomes ";2;10;11;12;".
             Dim xseiten As String = ";"
@@ -647,45 +647,45 @@ Module PDF
 
 
             Try
-                For i As Integer = 0 To UBound(temparray)
+                For i As Integer = 0 To UBound(seiten_angaben)
                     Dim page_nr As Integer = 0
                     ' Entries that are neither numeric nor contain "-" are ignored without a
                     ' message.
-                    If IsNumeric(temparray(i)) = True Then
-                        page_nr = CInt(temparray(i))
+                    If IsNumeric(seiten_angaben(i)) = True Then
+                        page_nr = CInt(seiten_angaben(i))
                         If page_nr = 0 Then
-                            cl_pdf.status("Seite konnte nicht ermittelt werden (" & temparray(i) & "). ", True)
+                            cl_pdf.status("Seite konnte nicht ermittelt werden (" & seiten_angaben(i) & "). ", True)
                             Exit Sub
                         End If
 
                         If page_nr > pages_no Then
-                            cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & temparray(i) & "). ", True)
+                            cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & seiten_angaben(i) & "). ", True)
                             Exit Sub
                         End If
                         xseiten = xseiten & page_nr & ";"
                     Else
-                        If InStr(temparray(i), "-") > 0 Then
+                        If InStr(seiten_angaben(i), "-") > 0 Then
                             Dim page_from As Integer
                             ' A range with a missing or non-numeric side, such as "7-" or "a-3",
                             ' makes CInt throw; the Catch below reports it as an unreadable page.
-                            page_from = CInt(Left(temparray(i), InStr(temparray(i), "-") - 1))
+                            page_from = CInt(Left(seiten_angaben(i), InStr(seiten_angaben(i), "-") - 1))
                             Dim page_to As Integer
-                            page_to = CInt(Mid(temparray(i), InStr(temparray(i), "-") + 1))
+                            page_to = CInt(Mid(seiten_angaben(i), InStr(seiten_angaben(i), "-") + 1))
                             If page_from = 0 Or page_to = 0 Then
-                                cl_pdf.status("Seite konnte nicht ermittelt werden (" & temparray(i) & "). ", True)
+                                cl_pdf.status("Seite konnte nicht ermittelt werden (" & seiten_angaben(i) & "). ", True)
                                 Exit Sub
                             End If
                             ' Ranges must ascend; "5-3" is rejected, not reversed.
                             If page_from > page_to Then
-                                cl_pdf.status("Seite konnte nicht ermittelt werden (" & temparray(i) & "). ", True)
+                                cl_pdf.status("Seite konnte nicht ermittelt werden (" & seiten_angaben(i) & "). ", True)
                                 Exit Sub
                             End If
                             If page_from > pages_no Then
-                                cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & temparray(i) & "). ", True)
+                                cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & seiten_angaben(i) & "). ", True)
                                 Exit Sub
                             End If
                             If page_to > pages_no Then
-                                cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & temparray(i) & "). ", True)
+                                cl_pdf.status("Ungültige Seitenangabe, max. " & pages_no & " Seiten (" & seiten_angaben(i) & "). ", True)
                                 Exit Sub
                             End If
                             For j As Integer = page_from To page_to
@@ -1909,8 +1909,8 @@ Module PDF
             pdPage.CopyToClipboard(pRect, 0, 0, 100)
             obj = Clipboard.GetDataObject
             If obj.GetDataPresent(DataFormats.Bitmap) Then
-                Dim Bitmap As Bitmap
-                Bitmap = obj.GetData(DataFormats.Bitmap)
+                Dim clipboard_bmp As Bitmap
+                clipboard_bmp = obj.GetData(DataFormats.Bitmap)
 
 
                 Dim xnew_width As Integer = Allgemein.f.Vorschau.Width
@@ -1928,7 +1928,7 @@ Module PDF
                 Dim image1 As Image
                 Dim vorschau_bmp As Bitmap
 
-                image1 = Bitmap.GetThumbnailImage(xnew_width, xnew_height, Nothing, Nothing)
+                image1 = clipboard_bmp.GetThumbnailImage(xnew_width, xnew_height, Nothing, Nothing)
                 vorschau_bmp = New Bitmap(xnew_width + 7, xnew_height + 7, Imaging.PixelFormat.Format32bppArgb)
                 If Not IsNothing(Allgemein.f.Vorschau.Image) Then Allgemein.f.Vorschau.Image.Dispose()
                 Allgemein.f.Vorschau.Image = vorschau_bmp
@@ -1939,7 +1939,7 @@ Module PDF
                 xgraphics.DrawImage(image1, 0, 0, xnew_width, xnew_height)
                 xgraphics.Dispose()
                 image1.Dispose()
-                Bitmap.Dispose()
+                clipboard_bmp.Dispose()
             End If
             app.Close()
         Catch ex As Exception

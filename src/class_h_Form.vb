@@ -11,21 +11,21 @@ Public Class Class_h_Form
 
         Dim lform As System.Windows.Forms.Form
 
-        Dim viserver As Boolean = False
+        Dim visloaded As Boolean = False
 
-        viserver = False
+        visloaded = False
 
         For Each lform In Application.OpenForms()
 
             If lform.Name = xform Then
 
-                viserver = True
+                visloaded = True
                 Exit For
 
             End If
         Next lform
 
-        Return viserver
+        Return visloaded
 
     End Function
 

@@ -151,28 +151,28 @@ Public Class class_h_file
 
     Public Shared Function filename_get(ByVal xdatei As String) As String
 
-        Dim vext As String = ""
+        Dim vname As String = ""
 
         Try
-            vext = System.IO.Path.GetFileName(xdatei)
+            vname = System.IO.Path.GetFileName(xdatei)
         Catch ex As Exception
             Return ""
         End Try
-        Return vext
+        Return vname
 
 
     End Function
 
     Public Shared Function filename_without_extension_get(ByVal xdatei As String) As String
 
-        Dim vext As String = ""
+        Dim vname As String = ""
 
         Try
-            vext = System.IO.Path.GetFileNameWithoutExtension(xdatei)
+            vname = System.IO.Path.GetFileNameWithoutExtension(xdatei)
         Catch ex As Exception
             Return ""
         End Try
-        Return vext
+        Return vname
 
 
     End Function

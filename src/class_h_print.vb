@@ -2,8 +2,8 @@ Public Class Class_h_print
     Public Shared Function printer_get_default() As String
         Dim x As String = ""
         Dim c As String = "."
-        For Each fied As Object In GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & c & "\root\cimv2").ExecQuery("Select * from Win32_Printer where default = true")
-            x = fied.name
+        For Each drucker As Object In GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & c & "\root\cimv2").ExecQuery("Select * from Win32_Printer where default = true")
+            x = drucker.name
         Next
         ' Returns an empty string when no printer is marked as the default.
         Return x
@@ -34,12 +34,12 @@ Public Class Class_h_print
         ds.Columns.Add(dc)
         Try
             Dim c As String = "."
-            Dim moSearcher As Object, col As Object
+            Dim moSearcher As Object, drucker As Object
             moSearcher = GetObject("winmgmts:{impersonationLevel=impersonate}!\\" & c & "\root\cimv2").ExecQuery("Select * from Win32_Printer")
             If (moSearcher.count) > 0 Then
-                For Each col In moSearcher
+                For Each drucker In moSearcher
                     t = ds.NewRow
-                    t.Item("drucker") = col.name
+                    t.Item("drucker") = drucker.name
                     ds.Rows.Add(t)
                 Next
                 rCode = ds
