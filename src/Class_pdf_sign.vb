@@ -2,7 +2,6 @@ Imports System.IO
 Imports Org.BouncyCastle.Pkcs
 Imports Org.BouncyCastle.X509
 Imports iTextSharp.text
-Imports iTextSharp.text.error_messages
 Imports iTextSharp.text.pdf
 Public Class Class_pdf_sign
     Protected certificate As Class_Certificate
